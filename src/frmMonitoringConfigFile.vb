@@ -18,7 +18,7 @@ Public Class frmMonitoringConfigFile
     End Sub
 
     Private Sub frmMonitoringConfigFile_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        MonitoringConfigDirectory = GetLeafValue(Application.StartupPath & "\Settings.xml", "PARAMETERS", "MONITORINGSERVICE", "MONITORINGPATH", "NotFound")
+        MonitoringConfigDirectory = GetLeafValue(Application.StartupPath & "\Settings.XML", "PARAMETERS", "MONITORINGSERVICE", "MONITORINGPATH", "NotFound")
         MonitoringConfigFileName = MonitoringConfigDirectory & "\Config.xml"
 
         txtMonitoringDirectory.Text = MonitoringConfigDirectory
@@ -357,7 +357,7 @@ Public Class frmMonitoringConfigFile
 
             'Also need to test that the found file is in a child directory of the tree that is being monitored.
             ' this is checked whenever the monitoring dir changes, but a check is needed here if not.
-            If InStr(Directory, GetLeafValue(Application.StartupPath & "\Settings.xml", "PARAMETERS", "MONITORINGSERVICE", "MONITORINGPATH", "NotFound"), CompareMethod.Text) <> 0 Then
+            If InStr(Directory, GetLeafValue(Application.StartupPath & "\Settings.XML", "PARAMETERS", "MONITORINGSERVICE", "MONITORINGPATH", "NotFound"), CompareMethod.Text) <> 0 Then
                 'Since this is a child dir of the existing one, cary on.
                 MonitoringConfigFileName = ConfigFileDialog.FileName
                 MonitoringConfigDirectory = System.IO.Directory.GetParent(MonitoringConfigFileName).ToString

@@ -489,9 +489,9 @@ Public Class frmScriptRunner
     End Sub
 
     Private Sub mnuScriptsMonitoring_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuScriptsMonitoring.Click
-        ' The path is re-read from Settings.xml on every click, not taken from the watcher. If it
+        ' The path is re-read from Settings.XML on every click, not taken from the watcher. If it
         ' is missing, monitoring is forced off.
-        If Directory.Exists(XMLConfig.GetLeafValue(Application.StartupPath & "\Settings.xml", "PARAMETERS", "MONITORINGSERVICE", "MONITORINGPATH", "NotFound")) Then
+        If Directory.Exists(XMLConfig.GetLeafValue(Application.StartupPath & "\Settings.XML", "PARAMETERS", "MONITORINGSERVICE", "MONITORINGPATH", "NotFound")) Then
             If mnuScriptsMonitoring.Checked Then
                 ' Only turning monitoring off asks for confirmation. Turning it on takes effect at
                 ' once.
@@ -726,7 +726,7 @@ Public Class frmScriptRunner
         Dim strXMLFile As String
         frmOptions = New frmOptions
         If frmOptions.ShowDialog(Me) = DialogResult.OK Then
-            strXMLFile = Application.StartupPath & "\Settings.xml"
+            strXMLFile = Application.StartupPath & "\Settings.XML"
             ScriptDirectory = XMLConfig.GetLeafValue(strXMLFile, "PARAMETERS", "MONITORINGSERVICE", "MONITORINGPATH", "NotFound")
             ' Setting Path throws if the new monitoring directory does not exist.
             Me.MyFileWatcher.Path = ScriptDirectory
@@ -881,7 +881,7 @@ Public Class frmScriptRunner
         UsedBy = XMLConfig.GetLeafValue(strXMLFile, "PARAMETERS", "CONFIGFILEUSAGE", "USEDBY", "NotFound")
 
         ' Each default above acts as a missing marker. NotFound marks missing paths and separator,
-        ' and -1 marks a missing timeout. Settings.xml must also be marked as used by APPLICATION.
+        ' and -1 marks a missing timeout. Settings.XML must also be marked as used by APPLICATION.
         ' Any failure sends the user to the options dialog or closes the form.
         If (ScriptDirectory = "NotFound") Or (OutputDirectory = "NotFound") Or (ErrorLog And (ErrorLogDirectory = "No logging" Or ErrorLogDirectory = "")) Or (ProcessLog And (ProcessLogDirectory = "No logging" Or ProcessLogDirectory = "")) Or (UsedBy <> "APPLICATION") Or (BatchSeperator = "NotFound") _
         Or (CommandTimeOut.ToString = "-1") Then
