@@ -213,6 +213,7 @@ Public Class clsWorker
                             ' ExecuteComplete sends the rest.
                             TempSQL = arrFileText(arrCounter).Trim
                             AsynchBatchCounter += 1
+                            mBatches += 1
                             AsynchStartTime = Now
                             AsynchConnection.Execute(TempSQL)
                             AsynchConnection.Close()
@@ -536,39 +537,28 @@ Canceled:
 
         pRecordset = Nothing
 
-        ' Appends the following elements into one command until one of them is the bare separator
-        ' and something has already been collected. Consumed elements are blanked, and arrCounter
-        ' is left on the last one read.
-        If arrCounter < arrFileText.Length - 1 Then
-            While (arrCounter < arrFileText.Length - 1)
-                arrCounter += 1
-                If arrFileText(arrCounter).Trim <> (vbNewLine & mBatchSeperator & vbNewLine).Trim Then
-                    tmpBuf = tmpBuf & arrFileText(arrCounter).Trim & vbNewLine
-                    arrFileText(arrCounter) = ""
-                Else
-                    If Not tmpBuf Is Nothing Then
-                        Exit While
-                    End If
+        ' Each element is one batch, the separators having been removed by the split. The next
+        ' non-empty element is sent as its own command, and arrCounter is left on it.
+        While arrCounter < arrFileText.Length - 1 And tmpBuf = ""
+            arrCounter += 1
+            tmpBuf = arrFileText(arrCounter).Trim
+        End While
+        If tmpBuf <> "" Then
+            AsynchBatchCounter += 1
+            mBatches += 1
+            AsynchStartTime = Now
+            Try
+                ' Completing this Execute raises this handler again, which continues the chain
+                ' until arrCounter reaches the last element.
+                AsynchConnection.Execute(tmpBuf)
+            Catch ex As Exception
+                AddToErrorLog("Error executing command." & vbNewLine & vbTab & vbTab & ex.Message(), True, True)
+                mErrorEncountered = True
+                If mErrorLogPrintCommand Then
                 End If
-            End While
-
-            If tmpBuf.Trim() <> "" Then
-                AsynchBatchCounter += 1
-                mBatches += 1
-                AsynchStartTime = Now
-                Try
-                    ' Completing this Execute raises this handler again, which continues the chain
-                    ' until arrCounter reaches the last element.
-                    AsynchConnection.Execute(tmpBuf)
-                Catch ex As Exception
-                    AddToErrorLog("Error executing command." & vbNewLine & vbTab & vbTab & ex.Message(), True, True)
-                    mErrorEncountered = True
-                    If mErrorLogPrintCommand Then
-                    End If
-                End Try
-            End If
+            End Try
         Else
-            ' Deletion happens only on the call that finds no elements left, that is after the
+            ' Deletion happens only on the call that finds no batch left, that is after the
             ' last results were written. ErrorEncountered is not checked.
             If mDeleteSourceFile Then
                 System.IO.File.Delete(mFileName)
