@@ -47,18 +47,19 @@ Public Class frmListFileStatus
 
     Private Sub trvFiles_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles trvFiles.AfterSelect
         Try
-            ' Each node's Tag holds the item's id, which is used here as the list index, so ids
-            ' must match list positions. Any failed lookup or late-bound member drops into the
-            ' catch below.
-            Me.lblFilename.Text = mFileStatusList(e.Node.Tag).FileName
-            Me.lblOutputDirectory.Text = mFileStatusList(e.Node.Tag).OutputDirectory
-            Me.lblManualScript.Text = mFileStatusList(e.Node.Tag).ManualScript
-            Me.lblStartTime.Text = mFileStatusList(e.Node.Tag).ScriptStartTime
-            Me.lblDuration.Text = mFileStatusList(e.Node.Tag).ScriptDuration.ToString
-            Me.lblResultsets.Text = mFileStatusList(e.Node.Tag).Resultsets
-            Me.lblBatches.Text = mFileStatusList(e.Node.Tag).Batches
-            Me.lblErrorEncountered.Text = mFileStatusList(e.Node.Tag).ErrorEncountered
-            Me.txtFileText.Text = mFileStatusList(e.Node.Tag).FileText
+            ' Each node's Tag holds the item itself, looked up here by its current position in the
+            ' list. An item no longer in the list, or a late-bound member that fails, drops into
+            ' the catch below.
+            Dim Index As Integer = mFileStatusList.IndexOf(e.Node.Tag)
+            Me.lblFilename.Text = mFileStatusList(Index).FileName
+            Me.lblOutputDirectory.Text = mFileStatusList(Index).OutputDirectory
+            Me.lblManualScript.Text = mFileStatusList(Index).ManualScript
+            Me.lblStartTime.Text = mFileStatusList(Index).ScriptStartTime
+            Me.lblDuration.Text = mFileStatusList(Index).ScriptDuration.ToString
+            Me.lblResultsets.Text = mFileStatusList(Index).Resultsets
+            Me.lblBatches.Text = mFileStatusList(Index).Batches
+            Me.lblErrorEncountered.Text = mFileStatusList(Index).ErrorEncountered
+            Me.txtFileText.Text = mFileStatusList(Index).FileText
         Catch expct As Exception
             If MsgBox("Unable to view the selected item because the status of this item has changed." & ControlChars.CrLf & "Do you want to refresh the data?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Status unavailable for item.") = MsgBoxResult.Yes Then
                 ' Rebuilds from the same list object, so only changes the caller made to that list
@@ -75,7 +76,7 @@ Public Class frmListFileStatus
         Dim intCount As Integer
         For intCount = 0 To mFileStatusList.Count - 1
             Dim tn As New TreeNode
-            tn.Tag = mFileStatusList(intCount).id
+            tn.Tag = mFileStatusList(intCount)
             tn.Text = mFileStatusList(intCount).filename
 
             trvFiles.Nodes.Add(tn)
