@@ -1,0 +1,177 @@
+Imports Script_Runner_Trial
+
+''' <summary>
+''' The script-running jobs, through frmScriptRunner and clsWorker as the program joins them,
+''' against the database that stubs/setup.sh creates.
+''' </summary>
+Public Class ScriptJobTests
+
+    <Fact>
+    Public Sub SingleFileRunsEachBatchOnItsOwnAndIsDeletedAfterTheLast()
+        Dim Scripts As String = NewFolder(), Output As String = NewFolder()
+        Dim Script As String = Path.Combine(Scripts, "three.sql")
+        WriteScript(Script, "CREATE TEMP TABLE sr_t (n int)",
+                    "INSERT INTO sr_t VALUES (1), (2);" & vbCrLf & "SELECT n FROM sr_t ORDER BY n",
+                    "SELECT count(*) AS total FROM sr_t")
+        Dim Runner As frmScriptRunner = NewRunner(Output, NewFolder())
+        Runner.ManualFileToRun = Script
+        Runner.ManualConfigFile = DsnConfig(Scripts)
+        Runner.ManualDeleteSourceFile = True
+
+        CallPrivate(Runner, "ExecuteFile", "\Local File")
+
+        Dim Worker As clsWorker = WaitForCompleted(Runner, 1)(0)
+        Dim Folder As String = Path.Combine(Output, "Local File")
+        Dim Names As List(Of String) = OutputFiles(Folder)
+        Assert.Equal(3, Names.Count)
+        Assert.StartsWith("three.sql Batch 1     Non resultset", Names(0))
+        Assert.StartsWith("three.sql Batch 2     Resultset 1", Names(1))
+        Assert.StartsWith("three.sql Batch 3     Resultset 1", Names(2))
+        Assert.Contains("n" & vbTab & Environment.NewLine & "1" & vbCrLf & "2" & vbCrLf, OutputText(Folder, "three.sql Batch 2"))
+        Assert.Contains("total" & vbTab & Environment.NewLine & "2" & vbCrLf, OutputText(Folder, "three.sql Batch 3"))
+        Assert.Equal(3, Worker.Batches)
+        Assert.False(Worker.ErrorEncountered)
+        Assert.False(File.Exists(Script))
+    End Sub
+
+    <Fact>
+    Public Sub MonitoredFolderRunsNewScriptsUntilMonitoringIsSwitchedOff()
+        Dim Watched As String = NewFolder(), Output As String = NewFolder()
+        WriteSettings(Watched, Output)
+        WriteConfig(Watched, "DATABASETYPE", "SQLSERVER", "SERVER", "localhost", "DATABASE", "scriptrunner",
+                    "USERNAME", "scriptrunner", "PASSWORD", "scriptrunner", "TRUSTEDCONNECTION", "False")
+        Dim Runner As frmScriptRunner = NewRunner(Output, NewFolder())
+        SetField(Runner, "ScriptDirectory", Watched)
+        Dim Watcher As FileSystemWatcher = GetField(Runner, "MyFileWatcher")
+        AddHandler Watcher.Created, [Delegate].CreateDelegate(GetType(FileSystemEventHandler), Runner, "OnCreated")
+        Watcher.Path = Watched
+        Watcher.EnableRaisingEvents = True
+        Runner.mnuScriptsMonitoring.Checked = True
+
+        WriteScript(Path.Combine(Watched, "watched.sql"), "SELECT current_user AS who")
+        WaitForCompleted(Runner, 1)
+        Assert.Contains("who" & vbTab & Environment.NewLine & "scriptrunner" & vbCrLf, OutputText(Output, "watched.sql Batch 1     Resultset 1"))
+
+        Dim Said As New List(Of String)
+        Dim Answers() As EventHandler = {AnswerMessage("Path does not exist.", Said),
+                                         WhenShown("Stop monitoring?", Sub(Box)
+                                                                           Said.Add(Box.Text)
+                                                                           Press(Box, "Yes")
+                                                                       End Sub)}
+        CallPrivate(Runner, "mnuScriptsMonitoring_Click", Runner, EventArgs.Empty)
+        StopWatching(Answers)
+        Assert.Equal({"Stop monitoring?"}, Said)
+        Assert.False(Runner.mnuScriptsMonitoring.Checked)
+        WriteScript(Path.Combine(Watched, "ignored.sql"), "SELECT 1")
+        Threading.Thread.Sleep(2000)
+        Application.DoEvents()
+        Assert.Equal(1, CType(GetField(Runner, "_completeclsWorkerList"), ArrayList).Count)
+
+        CallPrivate(Runner, "mnuScriptsMonitoring_Click", Runner, EventArgs.Empty)
+        Assert.True(Runner.mnuScriptsMonitoring.Checked)
+        WriteScript(Path.Combine(Watched, "again.sql"), "SELECT 2 AS two")
+        WaitForCompleted(Runner, 2)
+    End Sub
+
+    <Fact>
+    Public Sub DirectoryRunsEachScriptWithItsFoldersConfigAndSkipsConfigFiles()
+        Dim Scripts As String = NewFolder(), Output As String = NewFolder()
+        Dim SubFolder As String = Directory.CreateDirectory(Path.Combine(Scripts, "access")).FullName
+        WriteConfig(Scripts, "DATABASETYPE", "SQLSERVER", "SERVER", "localhost", "DATABASE", "scriptrunner",
+                    "USERNAME", "", "PASSWORD", "", "TRUSTEDCONNECTION", "True")
+        WriteScript(Path.Combine(Scripts, "trusted.sql"), "SELECT current_user AS who")
+        Dim AccessFile As String = Path.Combine(NewFolder(), "local.mdb")
+        File.WriteAllText(AccessFile, "")
+        WriteConfig(SubFolder, "DATABASETYPE", "MSACCESS", "FILENAME", AccessFile, "USERNAME", "", "PASSWORD", "")
+        WriteScript(Path.Combine(SubFolder, "access.sql"), "SELECT 'from access' AS source")
+        Dim Runner As frmScriptRunner = NewRunner(Output, NewFolder())
+        Runner.ManualDirectoryToRun = Scripts
+        Runner.ManualConfigFile = ""
+        Runner.ManualIncludeSubDirectories = True
+
+        CallPrivate(Runner, "ExecuteDirectory", "\Local Directory")
+
+        WaitForCompleted(Runner, 2)
+        Dim Folder As String = Path.Combine(Output, "Local Directory")
+        Assert.Equal(2, OutputFiles(Folder).Count)
+        Assert.Contains("who" & vbTab & Environment.NewLine & Environment.UserName & vbCrLf, OutputText(Folder, "trusted.sql Batch 1     Resultset 1"))
+        Assert.Contains("source" & vbTab & Environment.NewLine & "from access" & vbCrLf, OutputText(Folder, "access.sql Batch 1     Resultset 1"))
+        Assert.Equal("", Runner.rtfErrors.Text)
+    End Sub
+
+    <Theory>
+    <InlineData("bad SQL", "Error executing command.")>
+    <InlineData("failed connection", "Unable to connect to database.")>
+    <InlineData("missing config", "was not found.")>
+    <InlineData("unknown type", "Unknown database type. Unable to process file.")>
+    <InlineData("missing Access file", "Unable to process file.")>
+    Public Sub ErrorsGoToTheErrorBoxAndLogAndTheFileStillCompletes(ByVal Fault As String, ByVal Message As String)
+        Dim Scripts As String = NewFolder(), ErrorLogs As String = NewFolder()
+        Dim Script As String = Path.Combine(Scripts, "faulty.sql")
+        WriteScript(Script, If(Fault = "bad SQL", "SELEC nothing", "SELECT 1"))
+        Select Case Fault
+            Case "bad SQL" : DsnConfig(Scripts)
+            Case "failed connection" : WriteConfig(Scripts, "DSN", "NoSuchDataSource")
+            Case "unknown type" : WriteConfig(Scripts, "DATABASETYPE", "ORACLE")
+            Case "missing Access file" : WriteConfig(Scripts, "DATABASETYPE", "MSACCESS", "FILENAME", Path.Combine(Scripts, "gone.mdb"))
+        End Select
+        Dim Runner As frmScriptRunner = NewRunner(NewFolder(), ErrorLogs)
+        Runner.ManualFileToRun = Script
+        Runner.ManualConfigFile = ""
+
+        CallPrivate(Runner, "ExecuteFile", "\Local File")
+
+        WaitForCompleted(Runner, 1)
+        Assert.Contains("Unable to process: " & Script & ": ", Runner.rtfErrors.Text)
+        Assert.Contains(Message, Runner.rtfErrors.Text)
+        Dim ErrorLog As String = File.ReadAllText(Directory.GetFiles(ErrorLogs, "* Application Error Log.txt").Single())
+        Assert.Contains(Message, ErrorLog)
+        Assert.Contains("Completed: (Manual) " & Script, Runner.lstStatus.Items(Runner.lstStatus.Items.Count - 1).ToString())
+    End Sub
+
+    <Fact>
+    Public Sub ConfigFilesReadsTestsAndWritesTheMonitoredFoldersConfig()
+        Dim Watched As String = NewFolder()
+        WriteSettings(Watched, NewFolder())
+        Dim ConfigFile As String = WriteConfig(Watched, "DATABASETYPE", "SQLSERVER", "SERVER", "localhost", "DATABASE", "scriptrunner",
+                                               "USERNAME", "scriptrunner", "PASSWORD", "scriptrunner", "TRUSTEDCONNECTION", "False")
+        Dim Editor As New frmMonitoringConfigFile
+        Editor.Show()
+        Assert.Equal("DSNless", Editor.cboConnectionType.Text)
+        Assert.Equal("Microsoft SQL Server", Editor.cboDatabaseType.Text)
+        Assert.Equal("scriptrunner", Editor.txtDSNlessSQLServerUsername.Text)
+
+        Dim Said As New List(Of String)
+        Dim Answers() As EventHandler = {AnswerMessage("Successful connection.", Said), AnswerMessage("Unable to connect to the database.", Said)}
+        CallPrivate(Editor, "btnTestConnection_Click", Editor, EventArgs.Empty)
+        Editor.txtDSNlessDatabase.Text = "no_such_database"
+        CallPrivate(Editor, "btnTestConnection_Click", Editor, EventArgs.Empty)
+        StopWatching(Answers)
+        Assert.Equal({"Successful connection.", "Unable to connect to the database."}, Said)
+
+        Editor.chkTrustedConnection.Checked = True
+        CallPrivate(Editor, "btnOK_Click", Editor, EventArgs.Empty)
+        Editor.Close()
+        Assert.Equal("no_such_database", XMLConfig.GetLeafValue(ConfigFile, "CONNSTRING", "PROPERTIES", "DATABASE"))
+        Assert.Equal("True", XMLConfig.GetLeafValue(ConfigFile, "CONNSTRING", "PROPERTIES", "TRUSTEDCONNECTION"))
+    End Sub
+
+    <Fact>
+    Public Sub ViewErrorLogOpensTheChosenFile()
+        Dim ErrorLogs As String = NewFolder()
+        Dim LogFile As String = Path.Combine(ErrorLogs, "1-2-2026 Application Error Log.txt")
+        File.WriteAllText(LogFile, "logged line")
+        Dim Runner As frmScriptRunner = NewRunner(NewFolder(), ErrorLogs)
+        Dim Choose As EventHandler = WhenShown("Open", Sub(Dialog)
+                                                           TypeInto(Dialog, LogFile)
+                                                           Press(Dialog, "Open")
+                                                       End Sub)
+        CallPrivate(Runner, "mnuLogsViewErrorLog_Click", Runner, EventArgs.Empty)
+        StopWatching(Choose)
+        Dim Viewer As frmViewLog = Application.OpenForms.OfType(Of frmViewLog)().Single()
+        Assert.Equal("View Log: " & LogFile, Viewer.Text)
+        Assert.Equal("logged line", Viewer.rtfLogContents.Text.Trim())
+        Viewer.Close()
+    End Sub
+
+End Class
