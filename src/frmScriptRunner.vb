@@ -581,7 +581,7 @@ Public Class frmScriptRunner
             ' ExecuteDirectory walks.
             CurrentProjectString = Me.mManualDirectoryToRun
             SSItem = Me.mobjSSDatabase.VSSItem(mManualDirectoryToRun, False)
-            Me.mManualDirectoryToRun = Application.StartupPath & "\VSS\"
+            Me.mManualDirectoryToRun = Path.Combine(Application.StartupPath, "VSS")
 
             Try
                 objSSProjectRetreval.SSDatabase = Me.mobjSSDatabase
@@ -636,7 +636,7 @@ Public Class frmScriptRunner
             ' file name is then reused under the local VSS folder.
             CurrentFile = mManualDirectoryToRun & mManualFileToRun
             SSItem = Me.mobjSSDatabase.VSSItem(CurrentFile, False)
-            mManualFileToRun = Application.StartupPath & "\VSS\" & mManualFileToRun
+            mManualFileToRun = Path.Combine(Application.StartupPath, "VSS", mManualFileToRun)
 
             If mManualSSLabelName <> "" Then
                 Try
