@@ -90,32 +90,34 @@ Friend Module Helpers
     End Function
 
     ''' <summary>
-    ''' Runs Action once on the first open form whose caption is Caption, from the message loop of
-    ''' whatever modal dialog is running. The handler stays until the returned handler is removed.
+    ''' Runs Action on the first open form whose caption is Caption, once or each time one shows,
+    ''' from a timer that ticks in the message loop of whatever modal dialog is running, until
+    ''' StopWatching.
     ''' </summary>
-    Public Function WhenShown(ByVal Caption As String, ByVal Action As Action(Of Form)) As EventHandler
+    Public Function WhenShown(ByVal Caption As String, ByVal Action As Action(Of Form), Optional ByVal Once As Boolean = True) As System.Windows.Forms.Timer
         Dim Done As Boolean = False
-        Dim Handler As EventHandler =
+        Dim Watch As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler Watch.Tick,
             Sub(sender, e)
                 If Done Then Return
                 For Each OpenForm As Form In Application.OpenForms
                     If OpenForm.Text = Caption AndAlso OpenForm.Visible Then
-                        Done = True
+                        Done = Once
                         Action(OpenForm)
                         Return
                     End If
                 Next
             End Sub
-        AddHandler Application.Idle, Handler
-        Return Handler
+        Watch.Start()
+        Return Watch
     End Function
 
-    ''' <summary>Closes the message box with this caption when it shows, and records its text.</summary>
-    Public Function AnswerMessage(ByVal Caption As String, ByVal Said As List(Of String)) As EventHandler
+    ''' <summary>Answers OK, or No, to the message box with this caption each time it shows, and records it.</summary>
+    Public Function AnswerMessage(ByVal Caption As String, ByVal Said As List(Of String)) As System.Windows.Forms.Timer
         Return WhenShown(Caption, Sub(Box)
                                       Said.Add(Caption)
-                                      Box.Close()
-                                  End Sub)
+                                      If Not Press(Box, "OK") Then Press(Box, "No")
+                                  End Sub, False)
     End Function
 
     ''' <summary>Clicks the button captioned Caption, access key aside, on Owner or below it.</summary>
@@ -153,9 +155,9 @@ Friend Module Helpers
         XMLConfig.CreateLeaf(FileName, "PARAMETERS", "MONITORINGSERVICE", "OUTPUTPATH", OutputPath)
     End Sub
 
-    Public Sub StopWatching(ParamArray Handlers() As EventHandler)
-        For Each Handler As EventHandler In Handlers
-            RemoveHandler Application.Idle, Handler
+    Public Sub StopWatching(ParamArray Watches() As System.Windows.Forms.Timer)
+        For Each Watch As System.Windows.Forms.Timer In Watches
+            Watch.Dispose()
         Next
     End Sub
 

@@ -10,7 +10,7 @@ Public Class OptionsTests
         File.Delete(Application.StartupPath & "\Settings.XML")
         Dim Runner As New frmScriptRunner
         Dim Said As New List(Of String)
-        Dim Answers() As EventHandler = {
+        Dim Answers() As Timer = {
             AnswerMessage("Missing config file.", Said),
             AnswerMessage("Incorrect config file.", Said),
             WhenShown("Options", Sub(Dialog)

@@ -53,7 +53,7 @@ Public Class ScriptJobTests
         Assert.Contains("who" & vbTab & Environment.NewLine & "scriptrunner" & vbCrLf, OutputText(Output, "watched.sql Batch 1     Resultset 1"))
 
         Dim Said As New List(Of String)
-        Dim Answers() As EventHandler = {AnswerMessage("Path does not exist.", Said),
+        Dim Answers() As Timer = {AnswerMessage("Path does not exist.", Said),
                                          WhenShown("Stop monitoring?", Sub(Box)
                                                                            Said.Add(Box.Text)
                                                                            Press(Box, "Yes")
@@ -142,7 +142,7 @@ Public Class ScriptJobTests
         Assert.Equal("scriptrunner", Editor.txtDSNlessSQLServerUsername.Text)
 
         Dim Said As New List(Of String)
-        Dim Answers() As EventHandler = {AnswerMessage("Successful connection.", Said), AnswerMessage("Unable to connect to the database.", Said)}
+        Dim Answers() As Timer = {AnswerMessage("Successful connection.", Said), AnswerMessage("Unable to connect to the database.", Said)}
         CallPrivate(Editor, "btnTestConnection_Click", Editor, EventArgs.Empty)
         Editor.txtDSNlessDatabase.Text = "no_such_database"
         CallPrivate(Editor, "btnTestConnection_Click", Editor, EventArgs.Empty)
@@ -162,7 +162,7 @@ Public Class ScriptJobTests
         Dim LogFile As String = Path.Combine(ErrorLogs, "1-2-2026 Application Error Log.txt")
         File.WriteAllText(LogFile, "logged line")
         Dim Runner As frmScriptRunner = NewRunner(NewFolder(), ErrorLogs)
-        Dim Choose As EventHandler = WhenShown("Open", Sub(Dialog)
+        Dim Choose As Timer = WhenShown("Open", Sub(Dialog)
                                                            TypeInto(Dialog, LogFile)
                                                            Press(Dialog, "Open")
                                                        End Sub)
