@@ -5,7 +5,8 @@
 set -euo pipefail
 export DEBIAN_FRONTEND=noninteractive
 
-PACKAGES="mono-complete xvfb xdotool imagemagick unixodbc odbc-postgresql libsqliteodbc sqlite3 postgresql"
+PACKAGES="mono-complete xvfb xdotool imagemagick unixodbc odbc-postgresql libsqliteodbc sqlite3 postgresql
+ fp-utils kchmviewer cups printer-driver-cups-pdf xdg-utils"
 if ! dpkg -s $PACKAGES >/dev/null 2>&1; then
     apt-get update -q
     apt-get install -y -q $PACKAGES
@@ -52,4 +53,9 @@ Port=5432
 Database=scriptrunner
 EOF
 odbcinst -i -s -l -r -f /tmp/scriptrunner-odbc.ini >/dev/null
+# Printing: a PDF printer (cups-pdf) as the default printer; PDFs land in ~/PDF of the user.
+pgrep -x cupsd >/dev/null || /usr/sbin/cupsd
+for i in $(seq 1 20); do lpstat -r >/dev/null 2>&1 && break; sleep 0.5; done
+lpstat -p PDF >/dev/null 2>&1 || lpadmin -p PDF -E -v cups-pdf:/ -m lsb/usr/cups-pdf/CUPS-PDF_opt.ppd 2>/dev/null
+lpadmin -d PDF
 echo "setup done"
