@@ -9,7 +9,6 @@ Namespace ADODB
 
     Public Enum EventStatusEnum
         adStatusOK = 1
-        adStatusErrorsOccurred = 2
     End Enum
 
     Public Enum StringFormatEnum
@@ -63,7 +62,7 @@ Namespace ADODB
         ''' Catalog becomes Database; Data Source becomes Server where a catalog is given, else
         ''' Database. App and the trusted-connection keys are dropped.
         ''' </summary>
-        Public Shared Function ToOdbc(ByVal ConnectionString As String) As String
+        Private Shared Function ToOdbc(ByVal ConnectionString As String) As String
             Dim HasCatalog As Boolean = ConnectionString.ToLowerInvariant().Contains("initial catalog=")
             Dim Result As New StringBuilder
             For Each Part As String In ConnectionString.Split(";"c)

@@ -23,6 +23,12 @@ Public Class SourceSafeJobTests
         DsnConfig(Path.Combine(Data, "App", "Sub"))
     End Sub
 
+    ''' <summary>The database the login handler opens.</summary>
+    Private Sub OpenDatabase()
+        Runner.objSSDatabase = New SourceSafeTypeLib.VSSDatabase
+        Runner.objSSDatabase.Open(IniFile, "tester", "")
+    End Sub
+
     Private Function Labels() As String
         Return File.ReadAllText(Path.Combine(Path.GetDirectoryName(IniFile), "labels.txt"))
     End Function
@@ -70,8 +76,7 @@ Public Class SourceSafeJobTests
     <InlineData(True)>
     <InlineData(False)>
     Public Sub DirectoryRetrievesLabelsAndRunsTheProject(ByVal IncludeSubProjects As Boolean)
-        Runner.objSSDatabase = New SourceSafeTypeLib.VSSDatabase
-        Runner.objSSDatabase.Open(IniFile, "tester", "")
+        OpenDatabase()
         Dim Tree As New List(Of String)
         Dim Choose As Timer = WhenShown("Run SourceSafe Directory",
             Sub(Dialog)
@@ -100,8 +105,7 @@ Public Class SourceSafeJobTests
 
     <Fact>
     Public Sub SingleFileIsFetchedLabelledRunAndDeleted()
-        Runner.objSSDatabase = New SourceSafeTypeLib.VSSDatabase
-        Runner.objSSDatabase.Open(IniFile, "tester", "")
+        OpenDatabase()
         Dim Files As New List(Of String)
         Dim Choose As Timer = WhenShown("Run SourceSafe File",
             Sub(Dialog)
