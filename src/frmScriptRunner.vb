@@ -1069,6 +1069,7 @@ Public Class frmScriptRunner
                     CancelScripts()
 
 
+                    MyFileWatcher.EnableRaisingEvents = False
                     MyFileWatcher = Nothing
                     Me.mobjSSDatabase = Nothing
 
@@ -1088,6 +1089,7 @@ Public Class frmScriptRunner
                 frmMessage.TopMost = True
                 frmMessage.lblMessage.Text = "Monitoring stopped"
                 Me.mobjSSDatabase = Nothing
+                MyFileWatcher.EnableRaisingEvents = False
                 MyFileWatcher = Nothing
                 ResetPerformanceCounters()
             End If

@@ -74,6 +74,16 @@ Public Class ScriptJobTests
     End Sub
 
     <Fact>
+    Public Sub ExitStopsWatchingTheMonitoredFolder()
+        Dim Runner As frmScriptRunner = NewRunner(NewFolder(), NewFolder())
+        Dim Watcher As FileSystemWatcher = GetField(Runner, "MyFileWatcher")
+        Watcher.Path = NewFolder()
+        Watcher.EnableRaisingEvents = True
+        CallPrivate(Runner, "frmSQLServerScriptRunner_Closing", Runner, New System.ComponentModel.CancelEventArgs())
+        Assert.False(Watcher.EnableRaisingEvents)
+    End Sub
+
+    <Fact>
     Public Sub DirectoryRunsEachScriptWithItsFoldersConfigAndSkipsConfigFiles()
         Dim Scripts As String = NewFolder(), Output As String = NewFolder()
         Dim SubFolder As String = Directory.CreateDirectory(Path.Combine(Scripts, "access")).FullName
