@@ -6,7 +6,7 @@ set -euo pipefail
 export DEBIAN_FRONTEND=noninteractive
 
 PACKAGES="mono-complete xvfb xdotool imagemagick unixodbc odbc-postgresql libsqliteodbc sqlite3 postgresql
- fp-utils kchmviewer cups printer-driver-cups-pdf xdg-utils x11-utils"
+ fp-utils kchmviewer cups printer-driver-cups-pdf xdg-utils x11-utils openbox trayer"
 if ! dpkg -s $PACKAGES >/dev/null 2>&1; then
     apt-get update -q
     apt-get install -y -q $PACKAGES
