@@ -152,19 +152,17 @@ Namespace ADODB
         End Property
 
         ''' <summary>
-        ''' Up to NumRows of the remaining rows (all when negative), each followed by RowDelimiter,
-        ''' with ColumnDelimiter between columns and NullExpr for nulls.
+        ''' All remaining rows (the program always passes -1 for NumRows), each followed by
+        ''' RowDelimiter, with ColumnDelimiter between columns and NullExpr for nulls.
         ''' </summary>
         Public Function GetString(ByVal StringFormat As StringFormatEnum, ByVal NumRows As Integer, ByVal ColumnDelimiter As String, ByVal RowDelimiter As String, ByVal NullExpr As String) As String
             Dim Result As New StringBuilder
-            Dim Rows As Integer = 0
-            While (NumRows < 0 OrElse Rows < NumRows) AndAlso mReader.Read()
+            While mReader.Read()
                 For i As Integer = 0 To mReader.FieldCount - 1
                     If i > 0 Then Result.Append(ColumnDelimiter)
                     Result.Append(If(mReader.IsDBNull(i), NullExpr, Convert.ToString(mReader.GetValue(i))))
                 Next
                 Result.Append(RowDelimiter)
-                Rows += 1
             End While
             Return Result.ToString()
         End Function

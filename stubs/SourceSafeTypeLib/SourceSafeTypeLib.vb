@@ -28,7 +28,7 @@ Namespace SourceSafeTypeLib
     Public Class VSSDatabase
         Implements IVSSDatabase
 
-        Private mIniFile As String
+        Friend IniFile As String
 
         Public Property CurrentProject As String = "$/" Implements IVSSDatabase.CurrentProject
 
@@ -36,22 +36,16 @@ Namespace SourceSafeTypeLib
             If Not File.Exists(SrcSafeIni) Then
                 Throw New FileNotFoundException("The SourceSafe database " & SrcSafeIni & " does not exist.", SrcSafeIni)
             End If
-            mIniFile = Path.GetFullPath(SrcSafeIni)
+            IniFile = Path.GetFullPath(SrcSafeIni)
         End Sub
 
         Public Function VSSItem(ByVal Spec As String, Optional ByVal Deleted As Boolean = False) As IVSSItem Implements IVSSDatabase.VSSItem
-            Dim ItemPath As String = Path.Combine(Path.GetDirectoryName(mIniFile), "data", Spec.Substring(2).TrimEnd("/"c).Replace("/"c, Path.DirectorySeparatorChar))
+            Dim ItemPath As String = Path.Combine(Path.GetDirectoryName(IniFile), "data", Spec.Substring(2).TrimEnd("/"c).Replace("/"c, Path.DirectorySeparatorChar))
             If Not Directory.Exists(ItemPath) AndAlso Not File.Exists(ItemPath) Then
                 Throw New FileNotFoundException(Spec & " is not an existing file or project.", Spec)
             End If
             Return New Item(Me, ItemPath, Spec)
         End Function
-
-        Friend ReadOnly Property IniFile As String
-            Get
-                Return mIniFile
-            End Get
-        End Property
     End Class
 
     Friend Class Item
