@@ -399,6 +399,12 @@ Public Class frmScriptRunner
 
     Public Sub AddToLog(ByVal TextToWrite As String, ByVal ToScreen As Boolean, ByVal ToFile As Boolean)
         Dim sw As StreamWriter
+        ' Workers call this from pool threads. Mono's controls do not pass such calls to the
+        ' window's thread and hang when the list scrolls, so the screen part is sent there.
+        If ToScreen And Me.InvokeRequired Then
+            Me.BeginInvoke(New Action(Of String, Boolean, Boolean)(AddressOf AddToLog), TextToWrite, True, False)
+            ToScreen = False
+        End If
         If ToScreen Then
             _statusLock.AcquireWriterLock(-1)
             Me.lstStatus.Items.Add(DateAndTime.Now.ToString & ": " & TextToWrite)
@@ -428,6 +434,11 @@ Public Class frmScriptRunner
 
     Public Sub AddToErrorLog(ByVal TextToWrite As String, ByVal ToScreen As Boolean, ByVal ToFile As Boolean)
         Dim sw As StreamWriter
+        ' As in AddToLog, the screen part goes to the window's thread.
+        If ToScreen And Me.InvokeRequired Then
+            Me.BeginInvoke(New Action(Of String, Boolean, Boolean)(AddressOf AddToErrorLog), TextToWrite, True, False)
+            ToScreen = False
+        End If
         If ToScreen Then
             _ErrorLock.AcquireWriterLock(-1)
             ' New errors are prepended, so the newest error appears at the top. The whole text is
@@ -1029,7 +1040,12 @@ Public Class frmScriptRunner
     End Sub
 
     Public Sub UpdateThreadView()
-        ' Called from the worker callbacks while they hold the writer lock, and from the UI.
+        ' Called from the worker callbacks while they hold the writer lock, and from the UI. As in
+        ' AddToLog, a worker's call is sent to the window's thread, which reads the lists itself.
+        If Me.InvokeRequired Then
+            Me.BeginInvoke(New MethodInvoker(AddressOf UpdateThreadView))
+            Exit Sub
+        End If
         _threadListLock.AcquireReaderLock(-1)
         Me.lblActiveThreads.Text = _activeclsWorkerList.Count.ToString
         Me.lblActiveThreads.Refresh()

@@ -139,6 +139,40 @@ Public Class ScriptJobTests
         Assert.Contains("Completed: (Manual) " & Script, Runner.lstStatus.Items(Runner.lstStatus.Items.Count - 1).ToString())
     End Sub
 
+    ''' <summary>Under Mono a control changed from a pool thread hangs the program once the list scrolls.</summary>
+    <Fact>
+    Public Sub WorkersChangeTheWindowOnlyOnItsOwnThread()
+        Dim Scripts As String = NewFolder()
+        Dim Script As String = Path.Combine(Scripts, "faulty.sql")
+        WriteScript(Script, "SELECT 1 AS one", "SELEC nothing")
+        DsnConfig(Scripts)
+        Dim Runner As frmScriptRunner = NewRunner(NewFolder(), NewFolder())
+        ' With its handle made, the window has a thread of its own, as when it is shown.
+        Dim Handle As IntPtr = Runner.Handle
+        Dim WindowThread As Integer = Threading.Thread.CurrentThread.ManagedThreadId, Elsewhere As Integer = 0
+        Dim Record As EventHandler = Sub(sender, e)
+                                         If Threading.Thread.CurrentThread.ManagedThreadId <> WindowThread Then Threading.Interlocked.Increment(Elsewhere)
+                                     End Sub
+        AddHandler Runner.lstStatus.SelectedIndexChanged, Record
+        AddHandler Runner.rtfErrors.TextChanged, Record
+        AddHandler Runner.lblCompleteThreads.TextChanged, Record
+        Runner.ManualFileToRun = Script
+        Runner.ManualConfigFile = ""
+
+        CallPrivate(Runner, "ExecuteFile", "\Local File")
+
+        WaitForCompleted(Runner, 1)
+        Dim Deadline As Date = Now.AddSeconds(60)
+        While Runner.lblCompleteThreads.Text <> "1" AndAlso Now < Deadline
+            Application.DoEvents()
+        End While
+        Assert.Equal(0, Elsewhere)
+        Assert.Contains("Completed: (Manual) " & Script, Runner.lstStatus.Items(Runner.lstStatus.Items.Count - 1).ToString())
+        Assert.Contains("Error executing command.", Runner.rtfErrors.Text)
+        Assert.Equal("1", Runner.lblCompleteThreads.Text)
+        Runner.Dispose()
+    End Sub
+
     <Fact>
     Public Sub ConfigFilesReadsTestsAndWritesTheMonitoredFoldersConfig()
         Dim Watched As String = NewFolder()
