@@ -742,6 +742,7 @@ Public Class frmScriptRunner
             ' Setting Path throws if the new monitoring directory does not exist.
             Me.MyFileWatcher.Path = ScriptDirectory
             IncludeSubDirectories = CBool(XMLConfig.GetLeafValue(strXMLFile, "PARAMETERS", "MONITORINGSERVICE", "INCLUDESUBDIRECTORIES", "NotFound"))
+            Me.MyFileWatcher.IncludeSubdirectories = IncludeSubDirectories
             OutputDirectory = XMLConfig.GetLeafValue(strXMLFile, "PARAMETERS", "MONITORINGSERVICE", "OUTPUTPATH", "NotFound")
             ErrorLog = CBool(XMLConfig.GetLeafValue(strXMLFile, "PARAMETERS", "ERRORLOGGING", "LOG", "NotFound"))
             ErrorLogDirectory = XMLConfig.GetLeafValue(strXMLFile, "PARAMETERS", "ERRORLOGGING", "PATH", "NotFound")

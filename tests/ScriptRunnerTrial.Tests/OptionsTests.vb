@@ -16,6 +16,7 @@ Public Class OptionsTests
             WhenShown("Options", Sub(Dialog)
                                      Dim Options As frmOptions = Dialog
                                      Options.txtMonitoringPath.Text = Watched
+                                     Options.chkIncludeSubDirectories.Checked = True
                                      Options.txtOutputPath.Text = Output
                                      Options.chkLogErrors.Checked = True
                                      Options.txtErrorLogPath.Text = ErrorLogs
@@ -31,6 +32,7 @@ Public Class OptionsTests
         Assert.Empty(Said)
         Assert.Equal(Watched, GetField(Runner, "ScriptDirectory"))
         Assert.Equal(Watched, CType(GetField(Runner, "MyFileWatcher"), FileSystemWatcher).Path)
+        Assert.True(CType(GetField(Runner, "MyFileWatcher"), FileSystemWatcher).IncludeSubdirectories)
         Assert.Equal(Output, GetField(Runner, "OutputDirectory"))
         Assert.True(GetField(Runner, "ErrorLog"))
         Assert.Equal(ErrorLogs, GetField(Runner, "ErrorLogDirectory"))
