@@ -816,6 +816,11 @@ Public Class frmScriptRunner
 
     Private Sub frmSQLServerSrciptRunner_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim strXMLFile As String, UsedBy As String
+        ' Mono raises Load again each time the handle is re-created, as a restore from the tray
+        ' does. The work below is done the first time only.
+        Static Loaded As Boolean
+        If Loaded Then Exit Sub
+        Loaded = True
 
 
         Dim Splash As New frmSplash

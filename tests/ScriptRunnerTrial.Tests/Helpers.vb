@@ -153,6 +153,9 @@ Friend Module Helpers
         XMLConfig.CreateBranch(FileName, "PARAMETERS", "MONITORINGSERVICE")
         XMLConfig.CreateLeaf(FileName, "PARAMETERS", "MONITORINGSERVICE", "MONITORINGPATH", MonitoringPath)
         XMLConfig.CreateLeaf(FileName, "PARAMETERS", "MONITORINGSERVICE", "OUTPUTPATH", OutputPath)
+        XMLConfig.CreateBranch(FileName, "PARAMETERS", "DATABASESETTINGS")
+        XMLConfig.CreateLeaf(FileName, "PARAMETERS", "DATABASESETTINGS", "BATCHSEPERATOR", "GO")
+        XMLConfig.CreateLeaf(FileName, "PARAMETERS", "DATABASESETTINGS", "COMMANDTIMEOUT", "30")
     End Sub
 
     Public Sub StopWatching(ParamArray Watches() As System.Windows.Forms.Timer)

@@ -73,6 +73,22 @@ Public Class ScriptJobTests
         WaitForCompleted(Runner, 2)
     End Sub
 
+    ''' <summary>Mono raises Load again when a restore from the tray re-creates the window.</summary>
+    <Fact>
+    Public Sub RestoreFromTheTrayDoesNotLoadTheWindowAgain()
+        WriteSettings(NewFolder(), NewFolder())
+        ' The splash counts the trial on App.ico beside the program, here the test host.
+        Dim Icon As String = Path.Combine(Application.StartupPath, "App.ico")
+        If Not File.Exists(Icon) Then File.Copy(Path.Combine(Path.GetDirectoryName(New Uri(GetType(ScriptJobTests).Assembly.CodeBase).LocalPath), "App.ico"), Icon)
+        Dim Runner As New frmScriptRunner
+        Runner.Show()
+        ' What minimising does in the Resize handler; without a window manager Xvfb does not minimise.
+        Runner.ShowInTaskbar = False
+        CallPrivate(Runner, "mnuNotifyIconRestore_Click", Runner, EventArgs.Empty)
+        Assert.Single(Runner.Text.Split({"trial uses left."}, StringSplitOptions.None).Skip(1))
+        Runner.Close()
+    End Sub
+
     <Fact>
     Public Sub ExitStopsWatchingTheMonitoredFolder()
         Dim Runner As frmScriptRunner = NewRunner(NewFolder(), NewFolder())
