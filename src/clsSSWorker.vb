@@ -31,8 +31,8 @@ Public Class clsSSWorker
         System.Threading.ThreadPool.QueueUserWorkItem(AddressOf Start)
     End Sub
     ''' <summary>
-    ''' OnclsSSWorkerEnd is reached after a normal finish, a cancel or the first failed file, so a
-    ''' caller can rely on it to release the worker.
+    ''' OnclsSSWorkerEnd is reached after a normal finish, a cancel, the first failed file or a
+    ''' failed project lookup, so a caller can rely on it to release the worker.
     ''' </summary>
     Public Sub Start(ByVal state As Object)
         If OnclsSSWorkerStart Is Nothing = False Then
@@ -48,50 +48,57 @@ Public Class clsSSWorker
         Dim lclSSAttributes As Long
         lclSSAttributes = 24704
 
-        SSItem = mobjSSDatabase.VSSItem(mSSProject)
-        ' The queue holds project paths, and item 1 is always the folder being read. Collection
-        ' indexes start at 1.
-        objFileCollection.Add(mSSProject)
+        ' A failed project or folder lookup ends the walk as a failed file does, so the end
+        ' callback still runs.
+        Try
+            SSItem = mobjSSDatabase.VSSItem(mSSProject)
+            ' The queue holds project paths, and item 1 is always the folder being read. Collection
+            ' indexes start at 1.
+            objFileCollection.Add(mSSProject)
 
-        While (objFileCollection.Count > 0 And mCanceled = False)
-            SSItem = mobjSSDatabase.VSSItem(objFileCollection.Item(1))
-            System.Windows.Forms.Application.DoEvents()
-            For Each SSChild In SSItem.Items(False)
-                If mCanceled Then
-                    Exit While
-                End If
-                Select Case SSChild.Type
-                    ' Type 0 items are subprojects. They are queued only when
-                    ' IncludeSubDirectories is set, and their paths end in "/" so a child name can
-                    ' be appended directly.
-                    Case 0
-                        If mIncludeSubDirectories Then
-                            objFileCollection.Add(objFileCollection(1) & SSChild.Name & "/")
-                            System.Windows.Forms.Application.DoEvents()
-                        End If
-                    Case SourceSafeTypeLib.VSSItemType.VSSITEM_FILE
-                        Try
-                            ' Maps a project path to a local path: every occurrence of SSProject
-                            ' becomes LocalStorageDirectory, then "/" becomes "\". Example:
-                            ' project "$/App/", local "C:\Out\", folder "$/App/Sub/", file "a.sql"
-                            ' gives "C:\Out\Sub\a.sql".
-                            lclLocalStorageDirectory = Replace(objFileCollection(1), mSSProject, mLocalStorageDirectory).Replace("/", "\") & SSChild.Name
-                            SSChild.Get(lclLocalStorageDirectory, lclSSAttributes)
+            While (objFileCollection.Count > 0 And mCanceled = False)
+                SSItem = mobjSSDatabase.VSSItem(objFileCollection.Item(1))
+                System.Windows.Forms.Application.DoEvents()
+                For Each SSChild In SSItem.Items(False)
+                    If mCanceled Then
+                        Exit While
+                    End If
+                    Select Case SSChild.Type
+                        ' Type 0 items are subprojects. They are queued only when
+                        ' IncludeSubDirectories is set, and their paths end in "/" so a child name can
+                        ' be appended directly.
+                        Case 0
+                            If mIncludeSubDirectories Then
+                                objFileCollection.Add(objFileCollection(1) & SSChild.Name & "/")
+                                System.Windows.Forms.Application.DoEvents()
+                            End If
+                        Case SourceSafeTypeLib.VSSItemType.VSSITEM_FILE
+                            Try
+                                ' Maps a project path to a local path: every occurrence of SSProject
+                                ' becomes LocalStorageDirectory, then "/" becomes "\". Example:
+                                ' project "$/App/", local "C:\Out\", folder "$/App/Sub/", file "a.sql"
+                                ' gives "C:\Out\Sub\a.sql".
+                                lclLocalStorageDirectory = Replace(objFileCollection(1), mSSProject, mLocalStorageDirectory).Replace("/", "\") & SSChild.Name
+                                SSChild.Get(lclLocalStorageDirectory, lclSSAttributes)
 
-                            ' Resets the file's attributes to Normal after the Get, so the local
-                            ' copy can be edited or overwritten by a later run.
-                            SetAttr(lclLocalStorageDirectory, FileAttribute.Normal)
-                            RaiseEvent FileRetrieved(objFileCollection(1) & SSChild.Name)
-                            System.Windows.Forms.Application.DoEvents()
-                        Catch ex As Exception
-                            mException = ex
-                            RaiseEvent ErrorOccured(ex)
-                            Exit While
-                        End Try
-                End Select
-            Next
-            objFileCollection.Remove(1)
-        End While
+                                ' Resets the file's attributes to Normal after the Get, so the local
+                                ' copy can be edited or overwritten by a later run.
+                                SetAttr(lclLocalStorageDirectory, FileAttribute.Normal)
+                                RaiseEvent FileRetrieved(objFileCollection(1) & SSChild.Name)
+                                System.Windows.Forms.Application.DoEvents()
+                            Catch ex As Exception
+                                mException = ex
+                                RaiseEvent ErrorOccured(ex)
+                                Exit While
+                            End Try
+                    End Select
+                Next
+                objFileCollection.Remove(1)
+            End While
+        Catch ex As Exception
+            mException = ex
+            RaiseEvent ErrorOccured(ex)
+        End Try
         SSItem = Nothing
         SSChild = Nothing
         arrName = Nothing

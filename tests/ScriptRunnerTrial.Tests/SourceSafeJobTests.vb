@@ -103,6 +103,19 @@ Public Class SourceSafeJobTests
         Assert.Empty(RetrievedScripts())
     End Sub
 
+    ''' <summary>A project that is gone when retrieval starts ends the worker through its end callback.</summary>
+    <Fact>
+    Public Sub RetrievalOfAMissingProjectStillEnds()
+        OpenDatabase()
+        Dim Worker As New clsSSWorker With {.SSDatabase = Runner.objSSDatabase, .SSProject = "$/Gone/",
+                                             .LocalStorageDirectory = NewFolder(), .IncludeSubDirectories = "True"}
+        Dim Ended As Boolean = False
+        Worker.OnclsSSWorkerEnd = Sub(Ending, OnThread) Ended = True
+        Worker.Start(Nothing)
+        Assert.True(Ended)
+        Assert.IsType(Of FileNotFoundException)(Worker.Exception)
+    End Sub
+
     <Fact>
     Public Sub SingleFileIsFetchedLabelledRunAndDeleted()
         OpenDatabase()
