@@ -146,10 +146,10 @@ Public Class clsWorker
                                 StrDB = XMLConfig.GetLeafValue(FullConfigFileName, "CONNSTRING", "PROPERTIES", "DATABASE", "")
                                 StrUserName = XMLConfig.GetLeafValue(FullConfigFileName, "CONNSTRING", "PROPERTIES", "USERNAME", "")
                                 StrPasswd = XMLConfig.GetLeafValue(FullConfigFileName, "CONNSTRING", "PROPERTIES", "PASSWORD", "")
-                                ' CBool of an empty string throws, so a SQLSERVER config must
-                                ' contain a TRUSTEDCONNECTION value that CBool accepts, such as
-                                ' True or False.
-                                TrustedConnection = CBool(XMLConfig.GetLeafValue(FullConfigFileName, "CONNSTRING", "PROPERTIES", "TRUSTEDCONNECTION", ""))
+                                ' A config without TRUSTEDCONNECTION logs on with the user name
+                                ' and password. A value must be one CBool accepts, such as True or
+                                ' False.
+                                TrustedConnection = CBool(XMLConfig.GetLeafValue(FullConfigFileName, "CONNSTRING", "PROPERTIES", "TRUSTEDCONNECTION", "False"))
                                 If Not TrustedConnection Then
                                     Connstring = "Provider=SQLOLEDB;DATA SOURCE=" & StrServer & ";INITIAL CATALOG=" & StrDB & _
                                                  ";User Id=" & StrUserName & ";PASSWORD=" & StrPasswd & ";"
@@ -224,8 +224,9 @@ Public Class clsWorker
                             End If
 
                         Catch ex As Exception
-                            ' On failure the connection is dropped and ErrorEncountered is set.
-                            ' The run then falls through to Completed.
+                            ' On failure an open connection is closed, then dropped, and
+                            ' ErrorEncountered is set. The run then falls through to Completed.
+                            If AsynchConnection.State = 1 Then AsynchConnection.Close()
                             AsynchConnection = Nothing
                             AddToErrorLog(strLocalErrorResult & vbNewLine & vbTab & vbTab & ex.Message(), True, True)
                             mErrorEncountered = True
@@ -509,13 +510,17 @@ Canceled:
                     ' and empty text for nulls.
                     SW.WriteLine(pRecordset.GetString(ADODB.StringFormatEnum.adClipString, -1, vbTab, vbNewLine, ""))
                     If mTimeBatchExecution Then
-                        SW.WriteLine(vbNewLine & vbNewLine & "Total time: {0} secs.", TempDuration)
+                        SW.WriteLine(vbNewLine & vbNewLine & "Total time: {0} secs.", TempDuration.TotalSeconds)
                     End If
                     SW.Flush()
                     SW.Close()
                     SW = Nothing
                 Catch ex As Exception
-                    Console.WriteLine(ex.Message())
+                    ' The results are lost, so the error is logged and the source file is kept.
+                    If Not SW Is Nothing Then SW.Close()
+                    AddToErrorLog("Unable to write output file." & vbNewLine & vbTab & vbTab & ex.Message(), True, True)
+                    mErrorEncountered = True
+                    mDeleteSourceFile = False
                 End Try
 
             Else
@@ -559,7 +564,8 @@ Canceled:
             End Try
         Else
             ' Deletion happens only on the call that finds no batch left, that is after the
-            ' last results were written. ErrorEncountered is not checked.
+            ' last results were written. ErrorEncountered is not checked, but a failed output
+            ' file has already turned deletion off.
             If mDeleteSourceFile Then
                 System.IO.File.Delete(mFileName)
             End If
@@ -576,7 +582,8 @@ Canceled:
     End Sub
 
     Private Sub AsynchConnection_ConnectComplete(ByVal pError As ADODB.Error, ByRef adStatus As ADODB.EventStatusEnum, ByVal pConnection As ADODB.Connection) Handles AsynchConnection.ConnectComplete
-        DBConnCounter.Increment()
+        ' A failed open also raises this event, with an error status, and is not counted.
+        If adStatus = ADODB.EventStatusEnum.adStatusOK Then DBConnCounter.Increment()
     End Sub
 
 

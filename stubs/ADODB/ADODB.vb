@@ -33,6 +33,13 @@ Namespace ADODB
         ''' <summary>Seconds allowed for every Execute on this connection; 0 waits without limit.</summary>
         Public Property CommandTimeout As Integer = 30
 
+        ''' <summary>1 (open) while the connection is open, 0 (closed) otherwise.</summary>
+        Public ReadOnly Property State As Integer
+            Get
+                Return If(mConnection IsNot Nothing AndAlso mConnection.State = Data.ConnectionState.Open, 1, 0)
+            End Get
+        End Property
+
         Public Sub Open(ByVal ConnectionString As String)
             mConnection = New OdbcConnection(ToOdbc(ConnectionString))
             mConnection.Open()

@@ -38,8 +38,9 @@ Public Class ScriptJobTests
     Public Sub MonitoredFolderRunsNewScriptsUntilMonitoringIsSwitchedOff()
         Dim Watched As String = NewFolder(), Output As String = NewFolder()
         WriteSettings(Watched, Output)
+        ' Without TRUSTEDCONNECTION the config logs on with its user name and password.
         WriteConfig(Watched, "DATABASETYPE", "SQLSERVER", "SERVER", "localhost", "DATABASE", "scriptrunner",
-                    "USERNAME", "scriptrunner", "PASSWORD", "scriptrunner", "TRUSTEDCONNECTION", "False")
+                    "USERNAME", "scriptrunner", "PASSWORD", "scriptrunner")
         Dim Runner As frmScriptRunner = NewRunner(Output, NewFolder())
         SetField(Runner, "ScriptDirectory", Watched)
         Dim Watcher As FileSystemWatcher = GetField(Runner, "MyFileWatcher")
@@ -131,12 +132,16 @@ Public Class ScriptJobTests
     <InlineData("missing config", "was not found.")>
     <InlineData("unknown type", "Unknown database type. Unable to process file.")>
     <InlineData("missing Access file", "Unable to process file.")>
+    <InlineData("unwritable output", "Unable to write output file.")>
     Public Sub ErrorsGoToTheErrorBoxAndLogAndTheFileStillCompletes(ByVal Fault As String, ByVal Message As String)
         Dim Scripts As String = NewFolder(), ErrorLogs As String = NewFolder()
-        Dim Script As String = Path.Combine(Scripts, "faulty.sql")
+        ' An output file name, the script's and the batch's, longer than a file name may be.
+        Dim Script As String = Path.Combine(Scripts, If(Fault = "unwritable output", New String("x"c, 220), "faulty") & ".sql")
         WriteScript(Script, If(Fault = "bad SQL", "SELEC nothing", "SELECT 1"))
+        Dim Connections As New PerformanceCounter("Script Runner Application Trial", "Database Connections", True)
+        Dim OpenBefore As Long = Connections.RawValue
         Select Case Fault
-            Case "bad SQL" : DsnConfig(Scripts)
+            Case "bad SQL", "unwritable output" : DsnConfig(Scripts)
             Case "failed connection" : WriteConfig(Scripts, "DSN", "NoSuchDataSource")
             Case "unknown type" : WriteConfig(Scripts, "DATABASETYPE", "ORACLE")
             Case "missing Access file" : WriteConfig(Scripts, "DATABASETYPE", "MSACCESS", "FILENAME", Path.Combine(Scripts, "gone.mdb"))
@@ -144,10 +149,13 @@ Public Class ScriptJobTests
         Dim Runner As frmScriptRunner = NewRunner(NewFolder(), ErrorLogs)
         Runner.ManualFileToRun = Script
         Runner.ManualConfigFile = ""
+        Runner.ManualDeleteSourceFile = True
 
         CallPrivate(Runner, "ExecuteFile", "\Local File")
 
         WaitForCompleted(Runner, 1)
+        Assert.True(File.Exists(Script))
+        Assert.Equal(OpenBefore, Connections.RawValue)
         Assert.Contains("Unable to process: " & Script & ": ", Runner.rtfErrors.Text)
         Assert.Contains(Message, Runner.rtfErrors.Text)
         Dim ErrorLog As String = File.ReadAllText(Directory.GetFiles(ErrorLogs, "* Application Error Log.txt").Single())
