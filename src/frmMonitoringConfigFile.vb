@@ -54,7 +54,7 @@ Public Class frmMonitoringConfigFile
                     txtDSNlessDatabase.Text = GetLeafValue(MonitoringConfigFileName, "CONNSTRING", "PROPERTIES", "DATABASE", "")
                     txtDSNlessSQLServerUsername.Text = GetLeafValue(MonitoringConfigFileName, "CONNSTRING", "PROPERTIES", "USERNAME", "")
                     txtDSNlessSQLServerPassword.Text = GetLeafValue(MonitoringConfigFileName, "CONNSTRING", "PROPERTIES", "PASSWORD", "")
-                    chkTrustedConnection.Checked = GetLeafValue(MonitoringConfigFileName, "CONNSTRING", "PROPERTIES", "TRUSTEDCONNECTION", "")
+                    chkTrustedConnection.Checked = GetLeafValue(MonitoringConfigFileName, "CONNSTRING", "PROPERTIES", "TRUSTEDCONNECTION", "False")
 
                     If chkTrustedConnection.Checked = False Then
                         ConnString = "Provider=SQLOLEDB;DATA SOURCE=" & txtDSNlessServer.Text & ";INITIAL CATALOG=" & txtDSNlessDatabase.Text & ";User Id=" & txtDSNlessSQLServerUsername.Text & ";Password=" & txtDSNlessSQLServerPassword.Text & ";"
@@ -130,6 +130,8 @@ Public Class frmMonitoringConfigFile
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+        ' Nothing is written while a required field is empty; Closing then keeps the dialog open.
+        If Not ValidateFields() Then Exit Sub
 
         'Re-create the config file as it stands right now.
         'Should probably just change the nodes that exist in the file, modify only the ones found in this dlg.

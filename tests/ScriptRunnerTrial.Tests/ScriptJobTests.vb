@@ -202,12 +202,19 @@ Public Class ScriptJobTests
         Dim Watched As String = NewFolder()
         WriteSettings(Watched, NewFolder())
         Dim ConfigFile As String = WriteConfig(Watched, "DATABASETYPE", "SQLSERVER", "SERVER", "localhost", "DATABASE", "scriptrunner",
-                                               "USERNAME", "scriptrunner", "PASSWORD", "scriptrunner", "TRUSTEDCONNECTION", "False")
+                                               "USERNAME", "scriptrunner", "PASSWORD", "scriptrunner")
         Dim Editor As New frmMonitoringConfigFile
         Editor.Show()
         Assert.Equal("DSNless", Editor.cboConnectionType.Text)
         Assert.Equal("Microsoft SQL Server", Editor.cboDatabaseType.Text)
         Assert.Equal("scriptrunner", Editor.txtDSNlessSQLServerUsername.Text)
+        Assert.False(Editor.chkTrustedConnection.Checked)
+
+        ' OK with a required field empty writes nothing.
+        Editor.txtDSNlessServer.Text = ""
+        CallPrivate(Editor, "btnOK_Click", Editor, EventArgs.Empty)
+        Assert.Equal("localhost", XMLConfig.GetLeafValue(ConfigFile, "CONNSTRING", "PROPERTIES", "SERVER"))
+        Editor.txtDSNlessServer.Text = "localhost"
 
         Dim Said As New List(Of String)
         Dim Answers() As Timer = {AnswerMessage("Successful connection.", Said), AnswerMessage("Unable to connect to the database.", Said)}
