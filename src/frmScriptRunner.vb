@@ -417,18 +417,24 @@ Public Class frmScriptRunner
             ' Each log file has its own lock, so concurrent workers append whole lines rather than
             ' interleaving.
             _ProcessLogLock.AcquireWriterLock(-1)
-            If Not Directory.Exists(ProcessLogDirectory) Then
-                Directory.CreateDirectory(ProcessLogDirectory)
-            End If
+            ' The file is closed and the lock released even when a write fails, so later calls
+            ' from other threads do not wait forever.
+            Try
+                If Not Directory.Exists(ProcessLogDirectory) Then
+                    Directory.CreateDirectory(ProcessLogDirectory)
+                End If
 
-            ' One file per day, named month-day-year with no zero padding. The directory is
-            ' created on demand before each write.
-            sw = File.AppendText(ProcessLogDirectory & "\" & DateTime.Now.Month & "-" & DateTime.Now.Day & "-" & DateTime.Now.Year & " Application Process Log.txt")
-            sw.WriteLine("{0} | {1}", Now.ToString, TextToWrite)
-            sw.Flush()
-            sw.Close()
-            sw = Nothing
-            _ProcessLogLock.ReleaseWriterLock()
+                ' One file per day, named month-day-year with no zero padding. The directory is
+                ' created on demand before each write.
+                sw = File.AppendText(ProcessLogDirectory & "\" & DateTime.Now.Month & "-" & DateTime.Now.Day & "-" & DateTime.Now.Year & " Application Process Log.txt")
+                sw.WriteLine("{0} | {1}", Now.ToString, TextToWrite)
+                sw.Flush()
+                sw.Close()
+                sw = Nothing
+            Finally
+                If Not sw Is Nothing Then sw.Close()
+                _ProcessLogLock.ReleaseWriterLock()
+            End Try
         End If
     End Sub
 
@@ -448,16 +454,21 @@ Public Class frmScriptRunner
         End If
         If ErrorLog And ToFile Then
             _ErrorLogLock.AcquireWriterLock(-1)
-            If Not Directory.Exists(ErrorLogDirectory) Then
-                Directory.CreateDirectory(ErrorLogDirectory)
-            End If
+            ' As in AddToLog, a failed write still closes the file and releases the lock.
+            Try
+                If Not Directory.Exists(ErrorLogDirectory) Then
+                    Directory.CreateDirectory(ErrorLogDirectory)
+                End If
 
-            sw = File.AppendText(ErrorLogDirectory & "\" & DateTime.Now.Month & "-" & DateTime.Now.Day & "-" & DateTime.Now.Year & " Application Error Log.txt")
-            sw.WriteLine("{0} | {1}", Now.ToString, TextToWrite)
-            sw.Flush()
-            sw.Close()
-            sw = Nothing
-            _ErrorLogLock.ReleaseWriterLock()
+                sw = File.AppendText(ErrorLogDirectory & "\" & DateTime.Now.Month & "-" & DateTime.Now.Day & "-" & DateTime.Now.Year & " Application Error Log.txt")
+                sw.WriteLine("{0} | {1}", Now.ToString, TextToWrite)
+                sw.Flush()
+                sw.Close()
+                sw = Nothing
+            Finally
+                If Not sw Is Nothing Then sw.Close()
+                _ErrorLogLock.ReleaseWriterLock()
+            End Try
         End If
     End Sub
 
@@ -1246,6 +1257,9 @@ Public Class frmScriptRunner
         PendingCounter.RawValue = 0
         ConnectionCounter.RawValue = 0
 
+        PerformanceCounter.Dispose()
+        PendingCounter.Dispose()
+        ConnectionCounter.Dispose()
     End Sub
 
     Private Sub CancelScripts()

@@ -163,6 +163,28 @@ Public Class ScriptJobTests
         Assert.Contains("Completed: (Manual) " & Script, Runner.lstStatus.Items(Runner.lstStatus.Items.Count - 1).ToString())
     End Sub
 
+    ''' <summary>A log write that fails leaves both logs free for the workers' next lines.</summary>
+    <Fact>
+    Public Sub FailedLogWritesLeaveTheLogsUsable()
+        Dim NotAFolder As String = Path.Combine(NewFolder(), "file")
+        File.WriteAllText(NotAFolder, "")
+        Dim Runner As frmScriptRunner = NewRunner(NewFolder(), Path.Combine(NotAFolder, "errors"))
+        SetField(Runner, "ProcessLog", True)
+        SetField(Runner, "ProcessLogDirectory", Path.Combine(NotAFolder, "process"))
+        Assert.ThrowsAny(Of IOException)(Sub() Runner.AddToLog("lost", False, True))
+        Assert.ThrowsAny(Of IOException)(Sub() Runner.AddToErrorLog("lost", False, True))
+
+        Dim Logs As String = NewFolder()
+        SetField(Runner, "ProcessLogDirectory", Logs)
+        SetField(Runner, "ErrorLogDirectory", Logs)
+        Dim Worker As Task = Task.Run(Sub()
+                                          Runner.AddToLog("kept", False, True)
+                                          Runner.AddToErrorLog("kept", False, True)
+                                      End Sub)
+        Assert.True(Worker.Wait(10000))
+        Assert.Equal(2, Directory.GetFiles(Logs).Length)
+    End Sub
+
     ''' <summary>Under Mono a control changed from a pool thread hangs the program once the list scrolls.</summary>
     <Fact>
     Public Sub WorkersChangeTheWindowOnlyOnItsOwnThread()
