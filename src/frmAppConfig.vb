@@ -59,15 +59,16 @@ Partial Class frmAppConfig
                         "Modifying this file could cause errors in another program." & vbNewLine & vbNewLine & _
                         "Would you want to proceed?", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical, "Incorrect config file.") = MsgBoxResult.No Then
                 Me.Close()
+                Exit Sub
             End If
         End If
 
         'Read the existing config file and populate the variables.
         txtMonitoringPath.Text = XMLConfig.GetLeafValue(Application.StartupPath & "\Settings.XML", "PARAMETERS", "MONITORINGSERVICE", "MONITORINGPATH", "NotFound")
 
-        theLeafValue = XMLConfig.GetLeafValue(Application.StartupPath & "\Settings.XML", "PARAMETERS", "MONITORINGSERVICE", "INCLUDESUBDIRECTORIES", "NotFound")
-        ' An empty leaf falls back to unchecked. Text other than True/False or a number throws
-        ' InvalidCastException from CType.
+        theLeafValue = XMLConfig.GetLeafValue(Application.StartupPath & "\Settings.XML", "PARAMETERS", "MONITORINGSERVICE", "INCLUDESUBDIRECTORIES", "")
+        ' An empty or missing leaf falls back to unchecked. Text other than True/False or a number
+        ' throws InvalidCastException from CType.
         If theLeafValue = vbNullString Then
             chkIncludeSubDirectories.Checked = False
         Else
@@ -78,7 +79,7 @@ Partial Class frmAppConfig
 
 
         'Error logging options and path.
-        theLeafValue = XMLConfig.GetLeafValue(Application.StartupPath & "\Settings.XML", "PARAMETERS", "ERRORLOGGING", "LOG", "NotFound")
+        theLeafValue = XMLConfig.GetLeafValue(Application.StartupPath & "\Settings.XML", "PARAMETERS", "ERRORLOGGING", "LOG", "")
         If theLeafValue = vbNullString Then
             chkLogErrors.Checked = False
         Else
@@ -88,7 +89,7 @@ Partial Class frmAppConfig
         txtErrorLogPath.Text = XMLConfig.GetLeafValue(Application.StartupPath & "\Settings.XML", "PARAMETERS", "ERRORLOGGING", "PATH", "NotFound")
 
         'Script processing options and path.
-        theLeafValue = XMLConfig.GetLeafValue(Application.StartupPath & "\Settings.XML", "PARAMETERS", "PROCESSLOGGING", "LOG", "NotFound")
+        theLeafValue = XMLConfig.GetLeafValue(Application.StartupPath & "\Settings.XML", "PARAMETERS", "PROCESSLOGGING", "LOG", "")
         If theLeafValue = vbNullString Then
             chkLogProcessing.Checked = False
         Else
@@ -98,17 +99,17 @@ Partial Class frmAppConfig
         txtProcessingLogPath.Text = XMLConfig.GetLeafValue(Application.StartupPath & "\Settings.XML", "PARAMETERS", "PROCESSLOGGING", "PATH", "NotFound")
 
         'Database settings.
-        theLeafValue = XMLConfig.GetLeafValue(Application.StartupPath & "\Settings.XML", "PARAMETERS", "DATABASESETTINGS", "BATCHSEPERATOR", "NotFound")
-        ' An empty leaf falls back to "GO", the same default the designer sets.
+        theLeafValue = XMLConfig.GetLeafValue(Application.StartupPath & "\Settings.XML", "PARAMETERS", "DATABASESETTINGS", "BATCHSEPERATOR", "")
+        ' An empty or missing leaf falls back to "GO", the same default the designer sets.
         If theLeafValue = vbNullString Then
             txtbatchSeperator.Text = "GO"
         Else
             txtbatchSeperator.Text = theLeafValue
         End If
 
-        theLeafValue = XMLConfig.GetLeafValue(Application.StartupPath & "\Settings.XML", "PARAMETERS", "DATABASESETTINGS", "COMMANDTIMEOUT", "NotFound")
+        theLeafValue = XMLConfig.GetLeafValue(Application.StartupPath & "\Settings.XML", "PARAMETERS", "DATABASESETTINGS", "COMMANDTIMEOUT", "")
         If theLeafValue = vbNullString Then
-            ' An empty leaf falls back to 30, the same default the designer sets.
+            ' An empty or missing leaf falls back to 30, the same default the designer sets.
             nudCommandTimeout.Value = 30
         Else
             ' NumericUpDown throws ArgumentOutOfRangeException if the stored number is below
@@ -116,7 +117,7 @@ Partial Class frmAppConfig
             nudCommandTimeout.Value = CType(theLeafValue, Decimal)
         End If
 
-        theLeafValue = XMLConfig.GetLeafValue(Application.StartupPath & "\Settings.XML", "PARAMETERS", "DATABASESETTINGS", "TIMEBATCHEXECUTION", "NotFound")
+        theLeafValue = XMLConfig.GetLeafValue(Application.StartupPath & "\Settings.XML", "PARAMETERS", "DATABASESETTINGS", "TIMEBATCHEXECUTION", "")
         If theLeafValue = vbNullString Then
             chkTimeBatchExecution.Checked = False
         Else
@@ -321,11 +322,10 @@ Partial Class frmAppConfig
             ValidateFields = False
         Else
             errPrvdr.SetError(btnOutputPath, "")
-            ' InStr gives the 1-based position of the monitoring path inside the output path, or 0
-            ' when it is absent. For example, monitoring "C:\Scripts" and output "C:\Scripts\Out"
-            ' gives 1, so this fails. A blank monitoring path also gives 1, so this error shows
-            ' alongside the blank-path error.
-            If InStr(txtOutputPath.Text, txtMonitoringPath.Text) <> 0 Then
+            ' Fails when the output path is the monitoring path or lies below it, in any letter
+            ' case. For example, monitoring "C:\Scripts" and output "C:\Scripts\Out" fails, while
+            ' the sibling "C:\Scripts2" passes.
+            If (txtOutputPath.Text & IO.Path.DirectorySeparatorChar).StartsWith(txtMonitoringPath.Text & IO.Path.DirectorySeparatorChar, StringComparison.OrdinalIgnoreCase) Then
                 errPrvdr.SetError(btnOutputPath, "The output path can not be a subdirectory of the monitoring path.")
                 ValidateFields = False
             End If
@@ -337,7 +337,7 @@ Partial Class frmAppConfig
                 ValidateFields = False
             Else
                 errPrvdr.SetError(btnProcessingLogPath, "")
-                If InStr(txtProcessingLogPath.Text, txtMonitoringPath.Text) <> 0 Then
+                If (txtProcessingLogPath.Text & IO.Path.DirectorySeparatorChar).StartsWith(txtMonitoringPath.Text & IO.Path.DirectorySeparatorChar, StringComparison.OrdinalIgnoreCase) Then
                     errPrvdr.SetError(btnProcessingLogPath, "The processing log path can not be a subdirectory of the monitoring path.")
                     ValidateFields = False
                 End If
@@ -352,7 +352,7 @@ Partial Class frmAppConfig
                 ValidateFields = False
             Else
                 errPrvdr.SetError(btnErrorLogPath, "")
-                If InStr(txtErrorLogPath.Text, txtMonitoringPath.Text) <> 0 Then
+                If (txtErrorLogPath.Text & IO.Path.DirectorySeparatorChar).StartsWith(txtMonitoringPath.Text & IO.Path.DirectorySeparatorChar, StringComparison.OrdinalIgnoreCase) Then
                     errPrvdr.SetError(btnErrorLogPath, "The error log path can not be a subdirectory of the monitoring path.")
                     ValidateFields = False
                 End If

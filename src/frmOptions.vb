@@ -60,8 +60,9 @@ Public Class frmOptions
                 ' to its default.
                 If File.Exists(sConfigPath) Then
                     If MsgBox("WARNING:" + vbNewLine + "This config file is not for this application." + vbNewLine + "Modifying this file could cause errors in another program." + vbNewLine + vbNewLine + "Would you want to proceed?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo, "Incorrect config file.") = MsgBoxResult.No Then
-                        ' Close does not leave this handler, so the fields below are still read.
+                        ' Close does not leave this handler, so the fields below are not read.
                         Me.Close()
+                        Exit Sub
                     End If
                 End If
         End Select
@@ -69,9 +70,9 @@ Public Class frmOptions
         'Load values for the application specific configurations.
 
         txtMonitoringPath.Text = XMLConfig.GetLeafValue(sConfigPath, "PARAMETERS", "MONITORINGSERVICE", "MONITORINGPATH", "NotFound")
-        sValue = XMLConfig.GetLeafValue(sConfigPath, "PARAMETERS", "MONITORINGSERVICE", "INCLUDESUBDIRECTORIES", "NotFound")
-        ' Only Nothing falls back to False. Any other text must be a value CBool accepts, such as
-        ' True, False or a number, or CBool throws.
+        sValue = XMLConfig.GetLeafValue(sConfigPath, "PARAMETERS", "MONITORINGSERVICE", "INCLUDESUBDIRECTORIES", "")
+        ' A missing leaf reads as empty and falls back to False. Any other text must be a value
+        ' CBool accepts, such as True, False or a number, or CBool throws.
         If sValue = Nothing Then
             chkIncludeSubDirectories.Checked = False
         Else
@@ -79,7 +80,7 @@ Public Class frmOptions
         End If
         txtOutputPath.Text = XMLConfig.GetLeafValue(sConfigPath, "PARAMETERS", "MONITORINGSERVICE", "OUTPUTPATH", "NotFound")
 
-        sValue = XMLConfig.GetLeafValue(sConfigPath, "PARAMETERS", "ERRORLOGGING", "LOG", "NotFound")
+        sValue = XMLConfig.GetLeafValue(sConfigPath, "PARAMETERS", "ERRORLOGGING", "LOG", "")
         If sValue = Nothing Then
             chkLogErrors.Checked = False
         Else
@@ -87,7 +88,7 @@ Public Class frmOptions
         End If
         txtErrorLogPath.Text = XMLConfig.GetLeafValue(sConfigPath, "PARAMETERS", "ERRORLOGGING", "PATH", "NotFound")
 
-        sValue = XMLConfig.GetLeafValue(sConfigPath, "PARAMETERS", "PROCESSLOGGING", "LOG", "NotFound")
+        sValue = XMLConfig.GetLeafValue(sConfigPath, "PARAMETERS", "PROCESSLOGGING", "LOG", "")
         If sValue = Nothing Then
             chkLogProcessing.Checked = False
         Else
@@ -95,7 +96,7 @@ Public Class frmOptions
         End If
         txtProcessingLogPath.Text = XMLConfig.GetLeafValue(sConfigPath, "PARAMETERS", "PROCESSLOGGING", "PATH", "NotFound")
 
-        sValue = XMLConfig.GetLeafValue(sConfigPath, "PARAMETERS", "DATABASESETTINGS", "BATCHSEPERATOR", "NotFound")
+        sValue = XMLConfig.GetLeafValue(sConfigPath, "PARAMETERS", "DATABASESETTINGS", "BATCHSEPERATOR", "")
         ' GO is used when no separator is stored, the same as the designer default.
         If sValue = Nothing Then
             txtbatchSeperator.Text = "GO"
@@ -103,7 +104,7 @@ Public Class frmOptions
             txtbatchSeperator.Text = sValue
         End If
 
-        sValue = XMLConfig.GetLeafValue(sConfigPath, "PARAMETERS", "DATABASESETTINGS", "COMMANDTIMEOUT", "NotFound")
+        sValue = XMLConfig.GetLeafValue(sConfigPath, "PARAMETERS", "DATABASESETTINGS", "COMMANDTIMEOUT", "")
         If sValue = Nothing Then
             nudCommandTimeout.Value = CDec(30)
         Else
@@ -112,7 +113,7 @@ Public Class frmOptions
             nudCommandTimeout.Value = CDec(sValue)
         End If
 
-        sValue = XMLConfig.GetLeafValue(sConfigPath, "PARAMETERS", "DATABASESETTINGS", "TIMEBATCHEXECUTION", "NotFound")
+        sValue = XMLConfig.GetLeafValue(sConfigPath, "PARAMETERS", "DATABASESETTINGS", "TIMEBATCHEXECUTION", "")
         If sValue = Nothing Then
             chkTimeBatchExecution.Checked = False
         Else
@@ -303,11 +304,10 @@ Public Class frmOptions
             ValidateFields = False
         Else
             errPrvdr.SetError(btnOutputPath, "")
-            ' InStr returns the match position, and any non-zero value counts as True. The check
-            ' flags the output path if it contains the monitoring path anywhere, for example
-            ' C:\Scripts\Out inside C:\Scripts. When the monitoring path is blank, InStr returns 1
-            ' for any non-empty path, so this error shows as well.
-            If InStr(txtOutputPath.Text, txtMonitoringPath.Text) Then
+            ' The check flags the output path if it is the monitoring path or lies below it, in
+            ' any letter case, for example C:\Scripts\Out below C:\Scripts, but not the sibling
+            ' C:\Scripts2.
+            If (txtOutputPath.Text & Path.DirectorySeparatorChar).StartsWith(txtMonitoringPath.Text & Path.DirectorySeparatorChar, StringComparison.OrdinalIgnoreCase) Then
                 errPrvdr.SetError(btnOutputPath, "The output path can not be a subdirectory of the monitoring path.")
                 ValidateFields = False
             End If
@@ -322,7 +322,7 @@ Public Class frmOptions
                 ValidateFields = False
             Else
                 errPrvdr.SetError(btnProcessingLogPath, "")
-                If InStr(txtProcessingLogPath.Text, txtMonitoringPath.Text) Then
+                If (txtProcessingLogPath.Text & Path.DirectorySeparatorChar).StartsWith(txtMonitoringPath.Text & Path.DirectorySeparatorChar, StringComparison.OrdinalIgnoreCase) Then
                     errPrvdr.SetError(btnProcessingLogPath, "The processing log path can not be a subdirectory of the monitoring path.")
                     ValidateFields = False
                 End If
@@ -338,7 +338,7 @@ Public Class frmOptions
                 ValidateFields = False
             Else
                 errPrvdr.SetError(btnErrorLogPath, "")
-                If InStr(txtErrorLogPath.Text, txtMonitoringPath.Text) Then
+                If (txtErrorLogPath.Text & Path.DirectorySeparatorChar).StartsWith(txtMonitoringPath.Text & Path.DirectorySeparatorChar, StringComparison.OrdinalIgnoreCase) Then
                     errPrvdr.SetError(btnErrorLogPath, "The error log path can not be a subdirectory of the monitoring path.")
                     ValidateFields = False
                 End If

@@ -929,6 +929,9 @@ Public Class frmScriptRunner
                 ProcessLog = CBool(XMLConfig.GetLeafValue(strXMLFile, "PARAMETERS", "PROCESSLOGGING", "LOG", "NotFound"))
                 ProcessLogDirectory = XMLConfig.GetLeafValue(strXMLFile, "PARAMETERS", "PROCESSLOGGING", "PATH", "NotFound")
                 ProcessLogPrintCommand = False
+                BatchSeperator = XMLConfig.GetLeafValue(strXMLFile, "PARAMETERS", "DATABASESETTINGS", "BATCHSEPERATOR", "NotFound")
+                CommandTimeOut = CLng(XMLConfig.GetLeafValue(strXMLFile, "PARAMETERS", "DATABASESETTINGS", "COMMANDTIMEOUT", "-1"))
+                TimeBatchExecution = CBool(XMLConfig.GetLeafValue(strXMLFile, "PARAMETERS", "DATABASESETTINGS", "TIMEBATCHEXECUTION", "False"))
 
             Else
                 ' Closes the form through the same path as File, Exit.

@@ -144,8 +144,8 @@ Friend Module Helpers
         Return False
     End Function
 
-    ''' <summary>Settings.XML beside the program, as Tools > Options writes it.</summary>
-    Public Sub WriteSettings(ByVal MonitoringPath As String, ByVal OutputPath As String)
+    ''' <summary>Settings.XML beside the program, as Tools > Options writes it, or an older one without database settings.</summary>
+    Public Sub WriteSettings(ByVal MonitoringPath As String, ByVal OutputPath As String, Optional ByVal DatabaseSettings As Boolean = True)
         Dim FileName As String = Application.StartupPath & "\Settings.XML"
         XMLConfig.CreateConfigFile(FileName, "PARAMETERS")
         XMLConfig.CreateBranch(FileName, "PARAMETERS", "CONFIGFILEUSAGE")
@@ -153,9 +153,16 @@ Friend Module Helpers
         XMLConfig.CreateBranch(FileName, "PARAMETERS", "MONITORINGSERVICE")
         XMLConfig.CreateLeaf(FileName, "PARAMETERS", "MONITORINGSERVICE", "MONITORINGPATH", MonitoringPath)
         XMLConfig.CreateLeaf(FileName, "PARAMETERS", "MONITORINGSERVICE", "OUTPUTPATH", OutputPath)
+        If Not DatabaseSettings Then Return
         XMLConfig.CreateBranch(FileName, "PARAMETERS", "DATABASESETTINGS")
         XMLConfig.CreateLeaf(FileName, "PARAMETERS", "DATABASESETTINGS", "BATCHSEPERATOR", "GO")
         XMLConfig.CreateLeaf(FileName, "PARAMETERS", "DATABASESETTINGS", "COMMANDTIMEOUT", "30")
+    End Sub
+
+    ''' <summary>The splash counts the trial on App.ico beside the program, here the test host.</summary>
+    Public Sub CopyTrialIcon()
+        Dim Icon As String = Path.Combine(Application.StartupPath, "App.ico")
+        If Not File.Exists(Icon) Then File.Copy(Path.Combine(Path.GetDirectoryName(New Uri(GetType(Helpers).Assembly.CodeBase).LocalPath), "App.ico"), Icon)
     End Sub
 
     Public Sub StopWatching(ParamArray Watches() As System.Windows.Forms.Timer)

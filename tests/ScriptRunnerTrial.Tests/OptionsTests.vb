@@ -42,4 +42,48 @@ Public Class OptionsTests
         Assert.True(GetField(Runner, "TimeBatchExecution"))
     End Sub
 
+    ''' <summary>
+    ''' A start with settings that lack the database leaves sends the user to Options, which fills
+    ''' its defaults for what the file lacks; the main window then takes what Options saved.
+    ''' </summary>
+    <Fact>
+    Public Sub StartWithMissingSettingsTakesThemFromOptions()
+        WriteSettings(NewFolder(), NewFolder(), False)
+        CopyTrialIcon()
+        Dim Runner As New frmScriptRunner
+        Dim Shown As New List(Of String)
+        Dim Answers() As Timer = {
+            WhenShown("Missing settings.", Sub(Box) Press(Box, "Yes")),
+            WhenShown("Options", Sub(Dialog)
+                                     Dim Options As frmOptions = Dialog
+                                     Shown.Add(Options.chkIncludeSubDirectories.Checked & " " & Options.txtbatchSeperator.Text & " " & Options.nudCommandTimeout.Value)
+                                     Options.txtbatchSeperator.Text = "NEXT"
+                                     Options.nudCommandTimeout.Value = 45
+                                     Options.chkTimeBatchExecution.Checked = True
+                                     Options.btnOk.PerformClick()
+                                 End Sub)}
+
+        Runner.Show()
+
+        StopWatching(Answers)
+        Assert.Equal({"False GO 30"}, Shown)
+        Assert.Equal("NEXT", GetField(Runner, "BatchSeperator"))
+        Assert.Equal(45L, GetField(Runner, "CommandTimeOut"))
+        Assert.True(GetField(Runner, "TimeBatchExecution"))
+        Runner.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AppConfigFillsItsDefaultsForLeavesTheFileLacks()
+        Dim Output As String = NewFolder()
+        WriteSettings(NewFolder(), Output, False)
+        Using Config As New frmAppConfig
+            Config.Show()
+            Assert.Equal(Output, Config.txtOutputPath.Text)
+            Assert.False(Config.chkIncludeSubDirectories.Checked)
+            Assert.Equal("GO", Config.txtbatchSeperator.Text)
+            Assert.Equal(30D, Config.nudCommandTimeout.Value)
+        End Using
+    End Sub
+
 End Class

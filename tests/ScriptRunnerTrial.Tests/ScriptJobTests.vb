@@ -78,9 +78,7 @@ Public Class ScriptJobTests
     <Fact>
     Public Sub RestoreFromTheTrayDoesNotLoadTheWindowAgain()
         WriteSettings(NewFolder(), NewFolder())
-        ' The splash counts the trial on App.ico beside the program, here the test host.
-        Dim Icon As String = Path.Combine(Application.StartupPath, "App.ico")
-        If Not File.Exists(Icon) Then File.Copy(Path.Combine(Path.GetDirectoryName(New Uri(GetType(ScriptJobTests).Assembly.CodeBase).LocalPath), "App.ico"), Icon)
+        CopyTrialIcon()
         Dim Runner As New frmScriptRunner
         Runner.Show()
         ' What minimising does in the Resize handler; without a window manager Xvfb does not minimise.
