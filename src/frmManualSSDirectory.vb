@@ -171,8 +171,7 @@ Public Class frmManualSSDirectory
 
         Call PopulateTree(newNode, objSSRootProject)
 
-        ' This must be set before Expand, because Expand raises AfterExpand, which reads
-        ' mySelectedNode to know which project to load.
+        ' The root is the selected node until the user picks another.
         mySelectedNode = newNode
         newNode.Expand()
 
@@ -214,10 +213,13 @@ Public Class frmManualSSDirectory
 #Region " trvSSProjects_AfterExpand Event "
 
     ''' <summary>
-    ''' The node to load comes from mySelectedNode, set by MouseDown or Load, not from e.Node.
+    ''' The expanded node, e.Node, is the one loaded, whether the mouse or the keyboard expanded
+    ''' it; it also becomes mySelectedNode.
     ''' </summary>
     Private Sub trvSSProjects_AfterExpand(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles trvSSProjects.AfterExpand
         Dim objSSProject As SourceSafeTypeLib.IVSSItem
+
+        mySelectedNode = e.Node
 
         If mySelectedNode.Tag = "$/" Then
             objSSProject = objSSDatabase.VSSItem(mySelectedNode.Tag)

@@ -185,7 +185,7 @@ Public Class frmManualSSFile
 
         Dim objSSProject As IVSSItem
 
-        ' Nothing to do when the click was not on a node.
+        ' A click on empty space lists the selected node's files again.
         If mySelectedTreeNode Is Nothing Then Exit Sub
 
         ' The root tag is "$", so it takes the Else branch and is opened as "$/".
@@ -202,16 +202,20 @@ Public Class frmManualSSFile
 
     Private Sub trvSSProjects_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles trvSSProjects.MouseDown
 
-        ' Click carries no position, so the node under the mouse is recorded here first; it is
-        ' Nothing when the press is on empty space.
-        mySelectedTreeNode = CType(Me.trvSSProjects.GetNodeAt(e.X, e.Y), TreeNode)
+        ' Click carries no position, so the node under the mouse is recorded here first. A press
+        ' on empty space keeps the node whose files are listed, which OK hands to the owner.
+        If Not Me.trvSSProjects.GetNodeAt(e.X, e.Y) Is Nothing Then
+            mySelectedTreeNode = CType(Me.trvSSProjects.GetNodeAt(e.X, e.Y), TreeNode)
+        End If
 
     End Sub
 
     Private Sub trvSSProjects_AfterExpand(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles trvSSProjects.AfterExpand
         Dim objSSProject As IVSSItem
 
-        ' This handler uses the node recorded on the last mouse down, not the node being expanded.
+        ' The node being expanded, by the mouse or the keyboard, is loaded, and its files are
+        ' listed, so it becomes the selected node.
+        mySelectedTreeNode = e.Node
         If CStr(mySelectedTreeNode.Tag) = "$/" Then
             objSSProject = objSSDatabase.VSSItem(CStr(mySelectedTreeNode.Tag), False)
         Else
@@ -321,8 +325,7 @@ Public Class frmManualSSFile
         ' because that's the one that was clicked on.
         mySelectedTreeNode = mParentNode
 
-        ' The root must already be stored in mySelectedTreeNode here, because expanding raises
-        ' AfterExpand, which reads that field rather than the expanded node.
+        ' Expanding raises AfterExpand, which loads the root again.
         mParentNode.Expand()
 
     End Sub

@@ -116,6 +116,57 @@ Public Class SourceSafeJobTests
         Assert.IsType(Of FileNotFoundException)(Worker.Exception)
     End Sub
 
+    ''' <summary>
+    ''' Projects expanded from the keyboard, after a mouse press on empty space, load their own
+    ''' subprojects and files, and OK hands on the project whose files are listed.
+    ''' </summary>
+    <Fact>
+    Public Sub TreesLoadTheProjectTheKeyboardExpands()
+        OpenDatabase()
+        Directory.CreateDirectory(Path.Combine(Path.GetDirectoryName(IniFile), "data", "App", "Sub", "Deep"))
+        Dim Seen As New List(Of String)
+        Dim PressEmptySpace = Sub(Tree As TreeView) CallPrivate(Tree.FindForm(), "trvSSProjects_MouseDown", Tree, New MouseEventArgs(MouseButtons.Left, 1, 2, Tree.Height - 2, 0))
+        Dim Choose() As Timer = {
+            WhenShown("Run SourceSafe Directory",
+                Sub(Dialog)
+                    Dim Chooser As frmManualSSDirectory = Dialog
+                    Try
+                        PressEmptySpace(Chooser.trvSSProjects)
+                        Dim Project As TreeNode = Chooser.trvSSProjects.Nodes(0).Nodes(0)
+                        Project.Expand()
+                        Seen.Add(Project.Nodes(0).Nodes.Count & " " & Project.Nodes(0).Nodes(0).Text)
+                    Catch ex As Exception
+                        Seen.Add(ex.GetType().Name)
+                    End Try
+                    Chooser.btnCancel.PerformClick()
+                End Sub),
+            WhenShown("Run SourceSafe File",
+                Sub(Dialog)
+                    Dim Chooser As frmManualSSFile = Dialog
+                    Try
+                        PressEmptySpace(Chooser.trvSSProjects)
+                        Chooser.trvSSProjects.Nodes(0).Nodes(0).Expand()
+                        Seen.Add(String.Join(" ", Chooser.lvwFiles.Items.Cast(Of ListViewItem).Select(Function(Item) Item.Text)))
+                        PressEmptySpace(Chooser.trvSSProjects)
+                        Chooser.txtFile.Text = "a.sql"
+                        Chooser.chkSpecialConfigFile.Checked = True
+                        Chooser.txtConfigFile.Text = DsnConfig(NewFolder())
+                        Chooser.btnOK.PerformClick()
+                    Catch ex As Exception
+                        Seen.Add(ex.GetType().Name)
+                        Chooser.btnCancel.PerformClick()
+                    End Try
+                End Sub)}
+
+        CallPrivate(Runner, "mnuScriptsLocateOthersSourceSafeDirectory_Click", Runner, EventArgs.Empty)
+        CallPrivate(Runner, "mnuScriptsLocateOthersSourceSafeSingleFile_Click", Runner, EventArgs.Empty)
+
+        StopWatching(Choose)
+        Assert.Equal({"1 Deep", "a.sql Config.xml"}, Seen)
+        WaitForCompleted(Runner, 1)
+        Assert.Contains("name" & vbTab & Environment.NewLine & "a" & vbCrLf, OutputText(Path.Combine(Output, "SS File"), "a.sql Batch 1     Resultset 1"))
+    End Sub
+
     <Fact>
     Public Sub SingleFileIsFetchedLabelledRunAndDeleted()
         OpenDatabase()
