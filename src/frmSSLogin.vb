@@ -26,8 +26,9 @@ Partial Public Class frmSSLogin
     End Property
 
     ''' <summary>
-    ''' Returns True only when both user name and database are non-blank, and enables OK on the same
-    ''' rule. The password is never checked, so it may be empty.
+    ''' Returns True only when both user name and database are non-blank and the database is an
+    ''' existing srcsafe.ini. OK is enabled on the non-blank rule alone. The password is never
+    ''' checked, so it may be empty.
     ''' </summary>
     Private Function ValidateFields()
         ValidateFields = True
@@ -45,9 +46,11 @@ Partial Public Class frmSSLogin
         Else
             If File.Exists(txtDatabase.Text) = False Then
                 MsgBox("The database " & txtDatabase.Text & " does not exist. Please select another.", MsgBoxStyle.Exclamation, "Invalid database.")
+                ValidateFields = False
             Else
                 If txtDatabase.Text.ToLower.EndsWith("srcsafe.ini") = False Then
                     MsgBox("The file selected is not a SourceSafe database. Please select another.", MsgBoxStyle.Exclamation, "Invalid database.")
+                    ValidateFields = False
                 End If
             End If
         End If
@@ -78,6 +81,9 @@ Partial Public Class frmSSLogin
             End Try
 
             Me.Close()
+        Else
+            ' OK carries DialogResult OK; clearing it keeps the dialog open to correct the fields.
+            Me.DialogResult = DialogResult.None
         End If
     End Sub
 
@@ -97,8 +103,9 @@ Partial Public Class frmSSLogin
                 .InitialDirectory = txtDatabase.Text
             End If
 
-            .ShowDialog(Me)
-            txtDatabase.Text = .FileName
+            If .ShowDialog(Me) = DialogResult.OK Then
+                txtDatabase.Text = .FileName
+            End If
         End With
 
         open = Nothing

@@ -43,6 +43,7 @@ Public Class SourceSafeJobTests
     Public Sub LoginOpensTheDatabaseOrSaysInvalidLogin(ByVal IniExists As Boolean)
         If Not IniExists Then File.Delete(IniFile)
         Dim Said As New List(Of String)
+        Dim Answer As DialogResult
         Dim Answers() As Timer = {
             AnswerMessage("Invalid database.", Said),
             AnswerMessage("Invalid login.", Said),
@@ -53,11 +54,15 @@ Public Class SourceSafeJobTests
                                                      Login.txtPassword.Text = "secret"
                                                      CallPrivate(Login, "ValidateFields")
                                                      Login.btnOK.PerformClick()
+                                                     ' A database that does not exist keeps the dialog open.
+                                                     Answer = Login.DialogResult
+                                                     If Answer = DialogResult.None Then Login.btnCancel.PerformClick()
                                                  End Sub)}
 
         CallPrivate(Runner, "mnuScriptsLocateOthersSourceSafeLogin_Click", Runner, EventArgs.Empty)
 
         StopWatching(Answers)
+        Assert.Equal(If(IniExists, DialogResult.OK, DialogResult.None), Answer)
         Assert.Equal(IniExists, Runner.SSLoggedIn)
         Assert.Equal(IniExists, Runner.mnuScriptsLocateOthersSourceSafeDirectory.Enabled)
         Assert.Equal(IniExists, Runner.mnuScriptsLocateOthersSourceSafeSingleFile.Enabled)
@@ -67,8 +72,7 @@ Public Class SourceSafeJobTests
             Assert.Equal(IniFile, XMLConfig.GetLeafValue(Remembered, "VSSDB", "DB", "LOCATION"))
             Assert.Equal("tester", XMLConfig.GetLeafValue(Remembered, "VSSDB", "DB", "USERNAME"))
         Else
-            Assert.Contains("Invalid database.", Said)
-            Assert.Equal("Invalid login.", Said.Last())
+            Assert.Equal({"Invalid database."}, Said.Distinct())
         End If
     End Sub
 
