@@ -40,7 +40,7 @@ Public Class frmViewLog
 
 
         ' Calculate the number of lines per page.
-        count = ev.MarginBounds.Height / printFont.GetHeight(ev.Graphics)
+        count = CSng(Math.Floor(ev.MarginBounds.Height / printFont.GetHeight(ev.Graphics)))
 
         Dim i As Integer = 0
         While i < count
@@ -56,7 +56,7 @@ Public Class frmViewLog
 
 
         ' If more lines exist, print another page.
-        If Not line Is Nothing Then
+        If streamToPrint.Peek() <> -1 Then
             ev.HasMorePages = True
         Else
             ev.HasMorePages = False
