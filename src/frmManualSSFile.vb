@@ -204,9 +204,8 @@ Public Class frmManualSSFile
 
         ' Click carries no position, so the node under the mouse is recorded here first. A press
         ' on empty space keeps the node whose files are listed, which OK hands to the owner.
-        If Not Me.trvSSProjects.GetNodeAt(e.X, e.Y) Is Nothing Then
-            mySelectedTreeNode = CType(Me.trvSSProjects.GetNodeAt(e.X, e.Y), TreeNode)
-        End If
+        Dim PressedNode As TreeNode = Me.trvSSProjects.GetNodeAt(e.X, e.Y)
+        If Not PressedNode Is Nothing Then mySelectedTreeNode = PressedNode
 
     End Sub
 
