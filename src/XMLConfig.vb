@@ -75,7 +75,7 @@ Friend Module XMLConfig
             CreateBranch = VariantType.Null
             Exit Function
         End Try
-        Dim ColorBasso As XmlElement
+        Dim objXmlElement As XmlElement
         For Each objXmlNode In objXmlDocument.GetElementsByTagName(ExistingTree)
 
             objXmlNodeList = objXmlNode.ChildNodes
@@ -89,10 +89,10 @@ Friend Module XMLConfig
             ' The flag is not reset for each tree element, so once the branch is found, no later
             ' tree element adds one.
             If Not blnExistingFound Then
-                ColorBasso = objXmlDocument.CreateElement(BranchToCreate)
-                ColorBasso.InnerText = ""
+                objXmlElement = objXmlDocument.CreateElement(BranchToCreate)
+                objXmlElement.InnerText = ""
                 ' The new element goes under the document root, whichever tree element matched.
-                objXmlDocument.DocumentElement.AppendChild(ColorBasso)
+                objXmlDocument.DocumentElement.AppendChild(objXmlElement)
                 objXmlDocument.Save(FileName)
             End If
         Next
@@ -122,7 +122,7 @@ Friend Module XMLConfig
             CreateLeaf = VariantType.Null
             Exit Function
         End Try
-        Dim ColorBasso As XmlElement
+        Dim objXmlElement As XmlElement
         For Each objXmlNode In objXmlDocument.GetElementsByTagName(ExistingTree)
 
             objXmlNodeList = objXmlNode.ChildNodes
@@ -141,9 +141,9 @@ Friend Module XMLConfig
 
 
                     If Not blnExistingFound Then
-                        ColorBasso = objXmlDocument.CreateElement(LeafToCreate)
-                        ColorBasso.InnerText = Leafvalue
-                        objXmlChildNode.AppendChild(ColorBasso)
+                        objXmlElement = objXmlDocument.CreateElement(LeafToCreate)
+                        objXmlElement.InnerText = Leafvalue
+                        objXmlChildNode.AppendChild(objXmlElement)
                         ' Save writes the whole document back at once, one time for each added
                         ' leaf.
                         objXmlDocument.Save(FileName)
@@ -212,10 +212,10 @@ Friend Module XMLConfig
     Public Function CreateConfigFile(ByVal FileName As String, ByVal TreeToCreate As String)
 
         Dim objXmlDocument As New XmlDocument
-        Dim ColorBasso As XmlElement
-        ColorBasso = objXmlDocument.CreateElement(TreeToCreate)
-        ColorBasso.InnerText = ""
-        objXmlDocument.AppendChild(ColorBasso)
+        Dim objXmlElement As XmlElement
+        objXmlElement = objXmlDocument.CreateElement(TreeToCreate)
+        objXmlElement.InnerText = ""
+        objXmlDocument.AppendChild(objXmlElement)
 
         Dim objXmlWriter As XmlTextWriter
         objXmlWriter = New XmlTextWriter(FileName, Nothing)
