@@ -64,10 +64,9 @@ Public Class clsSSWorker
                         Exit While
                     End If
                     Select Case SSChild.Type
-                        ' Type 0 items are subprojects. They are queued only when
-                        ' IncludeSubDirectories is set, and their paths end in "/" so a child name can
-                        ' be appended directly.
-                        Case 0
+                        ' Subprojects are queued only when IncludeSubDirectories is set, and their
+                        ' paths end in "/" so a child name can be appended directly.
+                        Case SourceSafeTypeLib.VSSItemType.VSSITEM_PROJECT
                             If mIncludeSubDirectories Then
                                 objFileCollection.Add(objFileCollection(1) & SSChild.Name & "/")
                                 System.Windows.Forms.Application.DoEvents()

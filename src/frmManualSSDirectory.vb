@@ -102,11 +102,10 @@ Public Class frmManualSSDirectory
 
         objSSDatabase.CurrentProject = objSSProject.Spec
 
-        ' Items(False) leaves out deleted items. Type 0 is a project and type 1 a file, so files
-        ' are never added to the tree.
+        ' Items(False) leaves out deleted items. Only projects are added to the tree, never files.
         For Each objSSSubProject In objSSProject.Items(False)
             Select Case objSSSubProject.Type
-                Case 0
+                Case VSSItemType.VSSITEM_PROJECT
                     NodeIndex = NodeExists(objSSSubProject.Name, SelectedNode.Nodes)
                     ' On a second expand the node already exists, so it is reused instead of being
                     ' added twice.
@@ -121,7 +120,7 @@ Public Class frmManualSSDirectory
                     ' Each child's own subprojects are loaded one level ahead, so its expand box
                     ' appears before it is opened.
                     Call PopulateSubProjects(newNode, objSSSubProject)
-                Case 1
+                Case VSSItemType.VSSITEM_FILE
             End Select
 
         Next
@@ -139,7 +138,7 @@ Public Class frmManualSSDirectory
         ' Only direct subprojects are added here. Deeper levels are filled when their parent is
         ' expanded.
         For Each objSSSubProject In objSSProject.Items(False)
-            If objSSSubProject.Type = 0 Then
+            If objSSSubProject.Type = VSSItemType.VSSITEM_PROJECT Then
                 newNode = New TreeNode
                 newNode.Text = objSSSubProject.Name
                 newNode.Tag = SelectedNode.Tag & "/" & objSSSubProject.Name

@@ -125,7 +125,7 @@ Public Class frmManualSSFile
         For Each SubItem In objSSProject.Items(False)
 
             Select Case SubItem.Type
-                Case 0
+                Case VSSItemType.VSSITEM_PROJECT
                     ' This is a project.  Check if exists first.
                     iIndex = NodeExists(SubItem.Name, SelectedNode.Nodes)
                     If iIndex = -1 Then
@@ -140,7 +140,7 @@ Public Class frmManualSSFile
                     ' is opened.
                     PopulateSubProjects(mChildNode, SubItem)
 
-                Case 1
+                Case VSSItemType.VSSITEM_FILE
                     ' This is a file.
                     mListItem = New ListViewItem
                     mListItem = lvwFiles.Items.Add(SubItem.Name)
@@ -159,7 +159,7 @@ Public Class frmManualSSFile
 
         ' This is only used to populate the next project level.
         For Each SubItem In objSSProject.Items(False)
-            If SubItem.Type = 0 Then
+            If SubItem.Type = VSSItemType.VSSITEM_PROJECT Then
 
                 mChildNode = New TreeNode
                 ' Set the project name
