@@ -110,7 +110,6 @@ Public Class frmManualSSDirectory
                     ' On a second expand the node already exists, so it is reused instead of being
                     ' added twice.
                     If NodeIndex = -1 Then
-                        newNode = New TreeNode
                         newNode = SelectedNode.Nodes.Add(objSSSubProject.Name)
                         newNode.Tag = SelectedNode.Tag & "/" & objSSSubProject.Name
                     Else

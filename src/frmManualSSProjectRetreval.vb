@@ -81,13 +81,12 @@ Public Class frmManualSSProjectRetreval
         lobjSSItem = mobjSSDatabase.VSSItem(mSSProject, False)
 
         ' A StartupPath of C:\Tools gives C:\Tools\VSS\, with the trailing backslash kept.
-        lstrLocalStorageDirectory = CStr(System.Windows.Forms.Application.StartupPath & "\VSS\")
+        lstrLocalStorageDirectory = System.Windows.Forms.Application.StartupPath & "\VSS\"
 
         SSWorker = New clsSSWorker
         With SSWorker
             .Owner = Me
             .SSDatabase = mobjSSDatabase
-            .IncludeSubDirectories = CType(Me.mIncludeSubDirectories, String)
             .LocalStorageDirectory = lstrLocalStorageDirectory
             .SSProject = Me.mSSProject
             .IncludeSubDirectories = mIncludeSubDirectories

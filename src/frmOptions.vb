@@ -17,12 +17,11 @@ Public Class frmOptions
     End Sub
 
     Private Sub TreeView1_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect
-        Dim sNodeSelected As String = e.Node.Text
 
         ' Matches the node text exactly, so the strings must match the TreeView node captions. Any
         ' other text leaves the panels as they are. All three panels sit at the same spot, so only
         ' one may be visible at a time.
-        Select Case sNodeSelected
+        Select Case e.Node.Text
             Case "Monitoring Service"
                 pnlMonitoringService.Visible = True
                 pnlLogging.Visible = False
@@ -106,7 +105,7 @@ Public Class frmOptions
 
         sValue = XMLConfig.GetLeafValue(sConfigPath, "PARAMETERS", "DATABASESETTINGS", "COMMANDTIMEOUT", "")
         If sValue = Nothing Then
-            nudCommandTimeout.Value = CDec(30)
+            nudCommandTimeout.Value = 30
         Else
             ' The stored text must convert to a number between the control's Minimum and Maximum,
             ' or setting Value throws.

@@ -21,7 +21,7 @@ Partial Public Class frmSSLogin
             Return CType(mOwner, Form)
         End Get
         Set(ByVal Value As Form)
-            mOwner = CType(Value, Form)
+            mOwner = Value
         End Set
     End Property
 
@@ -62,10 +62,10 @@ Partial Public Class frmSSLogin
             Dim xmlConfigFile As String = System.Windows.Forms.Application.StartupPath & "\VssConfig.xml"
 
             ' mOwner is typed Object, so these calls are late-bound. CallingForm must be set
-            ' first, and that form must expose SSUsername, SSPAssword and SSDatabase, or this
+            ' first, and that form must expose SSUsername, SSPassword and SSDatabase, or this
             ' fails at run time.
             mOwner.SSUsername = txtUsername.Text
-            mOwner.SSPAssword = txtPassword.Text
+            mOwner.SSPassword = txtPassword.Text
             mOwner.SSDatabase = txtDatabase.Text
 
             ' Only location and user name are written to the file, never the password. A save

@@ -945,7 +945,7 @@ Public Class frmScriptRunner
             MyFileWatcher.Filter = "*.*"
             ' FileName and DirectoryName must stay in the filter for Created events to be raised
             ' for new files and folders.
-            MyFileWatcher.NotifyFilter = CType((System.IO.NotifyFilters.LastAccess Or System.IO.NotifyFilters.LastWrite Or System.IO.NotifyFilters.FileName Or System.IO.NotifyFilters.DirectoryName), System.IO.NotifyFilters)
+            MyFileWatcher.NotifyFilter = System.IO.NotifyFilters.LastAccess Or System.IO.NotifyFilters.LastWrite Or System.IO.NotifyFilters.FileName Or System.IO.NotifyFilters.DirectoryName
 
             ' The handler is attached before Path is set. Setting Path throws when the directory
             ' is missing, so in that case the handler is already in place for when monitoring is
