@@ -30,8 +30,8 @@ Public Class frmManualSSFile
         Get
             Return CType(Me.mOwner, System.Windows.Forms.Form)
         End Get
-        Set(ByVal preferences As System.Windows.Forms.Form)
-            Me.mOwner = preferences
+        Set(ByVal Value As System.Windows.Forms.Form)
+            Me.mOwner = Value
         End Set
     End Property
 
@@ -112,8 +112,8 @@ Public Class frmManualSSFile
 
         Dim iIndex As Integer
         Dim SubItem As IVSSItem
-        Dim mListItem As ListViewItem
-        Dim mChildNode As TreeNode
+        Dim ListItem As ListViewItem
+        Dim ChildNode As TreeNode
 
         ' Set the current project to the selected project from the treeview.
         objSSDatabase.CurrentProject = objSSProject.Spec
@@ -129,23 +129,21 @@ Public Class frmManualSSFile
                     ' This is a project.  Check if exists first.
                     iIndex = NodeExists(SubItem.Name, SelectedNode.Nodes)
                     If iIndex = -1 Then
-                        mChildNode = New TreeNode
-                        mChildNode = CType(SelectedNode.Nodes.Add(SubItem.Name), TreeNode)
+                        ChildNode = SelectedNode.Nodes.Add(SubItem.Name)
                         ' Store the project spec in the treenode tag.
-                        mChildNode.Tag = SelectedNode.Tag & "/" & SubItem.Name
+                        ChildNode.Tag = SelectedNode.Tag & "/" & SubItem.Name
                     Else
-                        mChildNode = SelectedNode.Nodes(iIndex)
+                        ChildNode = SelectedNode.Nodes(iIndex)
                     End If
                     ' Adds the next level down so the child node can show an expand sign before it
                     ' is opened.
-                    PopulateSubProjects(mChildNode, SubItem)
+                    PopulateSubProjects(ChildNode, SubItem)
 
                 Case VSSItemType.VSSITEM_FILE
                     ' This is a file.
-                    mListItem = New ListViewItem
-                    mListItem = lvwFiles.Items.Add(SubItem.Name)
+                    ListItem = lvwFiles.Items.Add(SubItem.Name)
                     ' Store the file spec in the listview tag.
-                    mListItem.Tag = SelectedNode.Tag & "/" & SubItem.Name
+                    ListItem.Tag = SelectedNode.Tag & "/" & SubItem.Name
             End Select
 
         Next
@@ -154,23 +152,23 @@ Public Class frmManualSSFile
 
     Private Sub PopulateSubProjects(ByVal SelectedNode As TreeNode, ByVal objSSProject As IVSSItem)
 
-        Dim mChildNode As TreeNode
+        Dim ChildNode As TreeNode
         Dim SubItem As IVSSItem
 
         ' This is only used to populate the next project level.
         For Each SubItem In objSSProject.Items(False)
             If SubItem.Type = VSSItemType.VSSITEM_PROJECT Then
 
-                mChildNode = New TreeNode
+                ChildNode = New TreeNode
                 ' Set the project name
-                mChildNode.Text = CStr(SubItem.Name)
+                ChildNode.Text = SubItem.Name
                 ' Store the project spec in the treenode tag.
-                mChildNode.Tag = SelectedNode.Tag & "/" & SubItem.Name
+                ChildNode.Tag = SelectedNode.Tag & "/" & SubItem.Name
 
                 ' Only add the project if it hasn't been added before.
-                If NodeExists(mChildNode.Text, SelectedNode.Nodes) = -1 Then
-                    SelectedNode.Nodes.Add(mChildNode)
-                    Console.WriteLine(mChildNode.Text)
+                If NodeExists(ChildNode.Text, SelectedNode.Nodes) = -1 Then
+                    SelectedNode.Nodes.Add(ChildNode)
+                    Console.WriteLine(ChildNode.Text)
                 End If
             End If
         Next
@@ -301,7 +299,7 @@ Public Class frmManualSSFile
 
         Dim objSSProject As IVSSItem
 
-        Dim mParentNode As New TreeNode
+        Dim RootNode As New TreeNode
 
         ' Get the sourcesafe database object from the calling form.
         objSSDatabase = CType(mOwner.objSSDatabase, VSSDatabase)
@@ -311,21 +309,21 @@ Public Class frmManualSSFile
         objSSProject = objSSDatabase.VSSItem("$/", False)
 
         ' Add the root node.
-        mParentNode.Text = CStr("$/")
+        RootNode.Text = "$/"
         ' The root tag is "$", not "$/", so child specs built as Tag & "/" & Name come out as
         ' "$/Proj", then "$/Proj/Sub".
-        mParentNode.Tag = ("$")
-        trvSSProjects.Nodes.Add(mParentNode)
+        RootNode.Tag = "$"
+        trvSSProjects.Nodes.Add(RootNode)
 
         ' Populate the treeview nodes with projects
-        PopulateTree(mParentNode, objSSProject)
+        PopulateTree(RootNode, objSSProject)
 
         ' Set the node with the root directory as the selected one 
         ' because that's the one that was clicked on.
-        mySelectedTreeNode = mParentNode
+        mySelectedTreeNode = RootNode
 
         ' Expanding raises AfterExpand, which loads the root again.
-        mParentNode.Expand()
+        RootNode.Expand()
 
     End Sub
 
@@ -354,7 +352,7 @@ Public Class frmManualSSFile
     Private Sub lvwFiles_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lvwFiles.MouseDown
 
         ' Recorded here for the Click handler, which uses it without checking for Nothing.
-        mySelectedListNode = CType(Me.lvwFiles.GetItemAt(e.X, e.Y), ListViewItem)
+        mySelectedListNode = Me.lvwFiles.GetItemAt(e.X, e.Y)
 
     End Sub
 
