@@ -44,10 +44,9 @@ Public Class frmAbout
     End Sub
 
     ''' <summary>
-    ''' The Handles clause ties this to lblEmail2 despite the name; its mailto text opens the
-    ''' default mail program.
+    ''' Its mailto text opens the default mail program.
     ''' </summary>
-    Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lblEmail2.LinkClicked
+    Private Sub lblEmail2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lblEmail2.LinkClicked
         'Run the link using the default Windows URL handler
         System.Diagnostics.Process.Start(e.Link.LinkData.ToString)
     End Sub

@@ -60,7 +60,7 @@ Public Class frmListFileStatus
             Me.lblBatches.Text = mFileStatusList(Index).Batches
             Me.lblErrorEncountered.Text = mFileStatusList(Index).ErrorEncountered
             Me.txtFileText.Text = mFileStatusList(Index).FileText
-        Catch expct As Exception
+        Catch ex As Exception
             If MsgBox("Unable to view the selected item because the status of this item has changed." & ControlChars.CrLf & "Do you want to refresh the data?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Status unavailable for item.") = MsgBoxResult.Yes Then
                 ' Rebuilds from the same list object, so only changes the caller made to that list
                 ' appear.

@@ -374,21 +374,21 @@ Public Class frmMonitoringConfigFile
     End Sub
 
     Private Sub btnDatabaseFileName_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDatabaseFileName.Click
-        Dim Prop As OpenFileDialog
+        Dim DatabaseFileDialog As OpenFileDialog
 
-        Prop = New OpenFileDialog
-        Prop.FileName = txtDSNlessDatabaseFile.Text
+        DatabaseFileDialog = New OpenFileDialog
+        DatabaseFileDialog.FileName = txtDSNlessDatabaseFile.Text
 
-        Prop.CheckFileExists = True
-        Prop.CheckPathExists = True
-        Prop.Multiselect = False
-        Prop.Title = "Please select the Access database."
-        Prop.Filter = "Access databases (*.mdb)|*.mdb|All files (*.*)|*.*"
+        DatabaseFileDialog.CheckFileExists = True
+        DatabaseFileDialog.CheckPathExists = True
+        DatabaseFileDialog.Multiselect = False
+        DatabaseFileDialog.Title = "Please select the Access database."
+        DatabaseFileDialog.Filter = "Access databases (*.mdb)|*.mdb|All files (*.*)|*.*"
 
-        Prop.ShowDialog(Me)
+        DatabaseFileDialog.ShowDialog(Me)
 
-        txtDSNlessDatabaseFile.Text = Prop.FileName
-        Prop = Nothing
+        txtDSNlessDatabaseFile.Text = DatabaseFileDialog.FileName
+        DatabaseFileDialog = Nothing
     End Sub
 
     Private Sub chkTrustedConnection_CheckedChanged1(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkTrustedConnection.CheckedChanged

@@ -38,7 +38,7 @@ Public Class frmOptions
 
     End Sub
 
-    Private Sub frmAppConfig_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmOptions_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim sConfigPath As String = Application.StartupPath + "\Settings.XML"
         Dim sValue As String
 
@@ -122,55 +122,55 @@ Public Class frmOptions
 
     Private Sub btnMonitoringPath_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMonitoringPath.Click
         'Display dailog box to allow user to select what directory their script files are in.
-        Dim sPath As FolderBrowserDialog = New FolderBrowserDialog
+        Dim fbdMonitoringPath As FolderBrowserDialog = New FolderBrowserDialog
 
         ' The browse dialog starts at My Computer, so any local or mapped drive can be picked.
-        sPath.RootFolder = Environment.SpecialFolder.MyComputer
-        sPath.Description = "Please select the directory to monitor for new scripts."
+        fbdMonitoringPath.RootFolder = Environment.SpecialFolder.MyComputer
+        fbdMonitoringPath.Description = "Please select the directory to monitor for new scripts."
 
-        If sPath.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-            txtMonitoringPath.Text = sPath.SelectedPath
+        If fbdMonitoringPath.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+            txtMonitoringPath.Text = fbdMonitoringPath.SelectedPath
         End If
-        sPath = Nothing
+        fbdMonitoringPath = Nothing
     End Sub
 
     Private Sub btnOutputPath_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOutputPath.Click
         'Display dialog box to allow user to select what directory to store output files from processing their scripts.
-        Dim sPath As FolderBrowserDialog = New FolderBrowserDialog
+        Dim fbdOutputPath As FolderBrowserDialog = New FolderBrowserDialog
 
-        sPath.RootFolder = Environment.SpecialFolder.MyComputer
-        sPath.Description = "Please select the directory to store the results from the executed scripts."
+        fbdOutputPath.RootFolder = Environment.SpecialFolder.MyComputer
+        fbdOutputPath.Description = "Please select the directory to store the results from the executed scripts."
 
-        If sPath.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-            txtOutputPath.Text = sPath.SelectedPath
+        If fbdOutputPath.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+            txtOutputPath.Text = fbdOutputPath.SelectedPath
         End If
-        sPath = Nothing
+        fbdOutputPath = Nothing
     End Sub
 
     Private Sub btnProcessingLogPath_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProcessingLogPath.Click
         'Display dailog for the user to select the directotry that their log files will be stored.
-        Dim sPath As FolderBrowserDialog = New FolderBrowserDialog
+        Dim fbdProcessingLogPath As FolderBrowserDialog = New FolderBrowserDialog
 
-        sPath.RootFolder = Environment.SpecialFolder.MyComputer
-        sPath.Description = "Please select the directory to store the processing logs."
+        fbdProcessingLogPath.RootFolder = Environment.SpecialFolder.MyComputer
+        fbdProcessingLogPath.Description = "Please select the directory to store the processing logs."
 
-        If sPath.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-            txtProcessingLogPath.Text = sPath.SelectedPath
+        If fbdProcessingLogPath.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+            txtProcessingLogPath.Text = fbdProcessingLogPath.SelectedPath
         End If
-        sPath = Nothing
+        fbdProcessingLogPath = Nothing
     End Sub
 
     Private Sub btnErrorLogPath_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnErrorLogPath.Click
         'Display dialog for the user to select the directory that their log files will be stored.
-        Dim sPath As FolderBrowserDialog = New FolderBrowserDialog
+        Dim fbdErrorLogPath As FolderBrowserDialog = New FolderBrowserDialog
 
-        sPath.RootFolder = Environment.SpecialFolder.MyComputer
-        sPath.Description = "Please select the directory to store the error logs."
+        fbdErrorLogPath.RootFolder = Environment.SpecialFolder.MyComputer
+        fbdErrorLogPath.Description = "Please select the directory to store the error logs."
 
-        If sPath.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-            txtErrorLogPath.Text = sPath.SelectedPath
+        If fbdErrorLogPath.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+            txtErrorLogPath.Text = fbdErrorLogPath.SelectedPath
         End If
-        sPath = Nothing
+        fbdErrorLogPath = Nothing
 
     End Sub
 
@@ -376,7 +376,7 @@ Public Class frmOptions
     ''' OK carries DialogResult.OK and Cancel carries DialogResult.Cancel, so only an OK close is
     ''' validated. Cancel and the close box always close.
     ''' </summary>
-    Private Sub frmAppConfig_Closing(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+    Private Sub frmOptions_Closing(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
 
         'Only check for error if the form closing was from a click on the OK button.
         If Me.DialogResult = Windows.Forms.DialogResult.OK AndAlso Not (ValidateFields()) Then

@@ -825,7 +825,7 @@ Public Class frmScriptRunner
     End Sub
 
 
-    Private Sub frmSQLServerSrciptRunner_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmScriptRunner_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim strXMLFile As String, UsedBy As String
         ' Mono raises Load again each time the handle is re-created, as a restore from the tray
         ' does. The work below is done the first time only.
@@ -1081,7 +1081,7 @@ Public Class frmScriptRunner
     End Sub
 
 
-    Private Sub frmSQLServerScriptRunner_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+    Private Sub frmScriptRunner_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         ' Any error in this handler skips to the next statement, so the close continues past
         ' failures.
         On Error Resume Next
@@ -1216,7 +1216,7 @@ Public Class frmScriptRunner
     ''' ResetPerformanceCounters.
     ''' </summary>
     Private Function SetupCategory() As Boolean
-        Dim DatabaseConnectionsCounter As CounterCreationData, FileCounter As CounterCreationData
+        Dim DatabaseConnectionsCounter As CounterCreationData, ActiveFilesCounter As CounterCreationData
         If PerformanceCounterCategory.Exists(mParentApplicationName) Then
             Return False
         Else
@@ -1227,11 +1227,11 @@ Public Class frmScriptRunner
             PendingFilesCounter.CounterHelp = "This is the number of files that are waiting to be processed by the " & mParentApplicationName & " application."
             Counters.Add(PendingFilesCounter)
 
-            FileCounter = New CounterCreationData
-            FileCounter.CounterType = PerformanceCounterType.NumberOfItems64
-            FileCounter.CounterName = "Active Files"
-            FileCounter.CounterHelp = "This is the number of files that are currently being processed by the " & mParentApplicationName & " application."
-            Counters.Add(FileCounter)
+            ActiveFilesCounter = New CounterCreationData
+            ActiveFilesCounter.CounterType = PerformanceCounterType.NumberOfItems64
+            ActiveFilesCounter.CounterName = "Active Files"
+            ActiveFilesCounter.CounterHelp = "This is the number of files that are currently being processed by the " & mParentApplicationName & " application."
+            Counters.Add(ActiveFilesCounter)
 
             DatabaseConnectionsCounter = New CounterCreationData
             DatabaseConnectionsCounter.CounterType = PerformanceCounterType.NumberOfItems64
@@ -1249,24 +1249,24 @@ Public Class frmScriptRunner
     ''' SetupCategory.
     ''' </summary>
     Private Sub ResetPerformanceCounters()
-        Dim PerformanceCounter As New PerformanceCounter(mParentApplicationName, "Active Files", False)
+        Dim ActiveCounter As New PerformanceCounter(mParentApplicationName, "Active Files", False)
         Dim PendingCounter As New PerformanceCounter(mParentApplicationName, "Pending Files", False)
         Dim ConnectionCounter As New PerformanceCounter(mParentApplicationName, "Database Connections", False)
-        PerformanceCounter.RawValue = 0
+        ActiveCounter.RawValue = 0
         PendingCounter.RawValue = 0
         ConnectionCounter.RawValue = 0
 
-        PerformanceCounter.RawValue = 0
+        ActiveCounter.RawValue = 0
         PendingCounter.RawValue = 0
         ConnectionCounter.RawValue = 0
 
-        PerformanceCounter.Dispose()
+        ActiveCounter.Dispose()
         PendingCounter.Dispose()
         ConnectionCounter.Dispose()
     End Sub
 
     Private Sub CancelScripts()
-        Dim ObjSQLScriptRunner As clsWorker
+        Dim objWorker As clsWorker
 
         ' Set before the workers are signalled. ExecuteDirectory checks this flag between files
         ' and stops queueing once it is True. Nothing in this class clears it.
@@ -1275,23 +1275,23 @@ Public Class frmScriptRunner
 
         'This block of code will pass a cancel message to all pending files.
         _threadListLock.AcquireReaderLock(-1)
-        For Each ObjSQLScriptRunner In _pendingclsWorkerList
-            ObjSQLScriptRunner.Cancel()
+        For Each objWorker In _pendingclsWorkerList
+            objWorker.Cancel()
         Next
         _threadListLock.ReleaseReaderLock()
 
 
         'Pass a cancel message to all active files.
         _threadListLock.AcquireReaderLock(-1)
-        For Each ObjSQLScriptRunner In _activeclsWorkerList
-            ObjSQLScriptRunner.Cancel()
+        For Each objWorker In _activeclsWorkerList
+            objWorker.Cancel()
         Next
         _threadListLock.ReleaseReaderLock()
-        ObjSQLScriptRunner = Nothing
+        objWorker = Nothing
     End Sub
 
 
-    Private Sub frmSQLServerScriptRunner_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub frmScriptRunner_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         ' Minimising moves the form to the tray icon. Restoring from the tray menu returns it to
         ' normal size, while double-clicking the icon maximises it.
         Select Case Me.WindowState

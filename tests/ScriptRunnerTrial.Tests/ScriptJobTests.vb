@@ -94,7 +94,7 @@ Public Class ScriptJobTests
         Dim Watcher As FileSystemWatcher = GetField(Runner, "MyFileWatcher")
         Watcher.Path = NewFolder()
         Watcher.EnableRaisingEvents = True
-        CallPrivate(Runner, "frmSQLServerScriptRunner_Closing", Runner, New System.ComponentModel.CancelEventArgs())
+        CallPrivate(Runner, "frmScriptRunner_Closing", Runner, New System.ComponentModel.CancelEventArgs())
         Assert.False(Watcher.EnableRaisingEvents)
     End Sub
 
