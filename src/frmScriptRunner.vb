@@ -1256,10 +1256,6 @@ Public Class frmScriptRunner
         PendingCounter.RawValue = 0
         ConnectionCounter.RawValue = 0
 
-        ActiveCounter.RawValue = 0
-        PendingCounter.RawValue = 0
-        ConnectionCounter.RawValue = 0
-
         ActiveCounter.Dispose()
         PendingCounter.Dispose()
         ConnectionCounter.Dispose()
