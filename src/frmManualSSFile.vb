@@ -20,7 +20,7 @@ Public Class frmManualSSFile
     Private objSSDatabase As VSSDatabase
 
     Private mySelectedTreeNode As TreeNode
-    Private mySelectedListNode As ListViewItem
+    Private mySelectedListItem As ListViewItem
 
 #End Region
 
@@ -345,14 +345,14 @@ Public Class frmManualSSFile
     Private Sub lvwFiles_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvwFiles.Click
 
         ' Set the selected listview item to the filename text box.
-        txtFile.Text = mySelectedListNode.Text
+        txtFile.Text = mySelectedListItem.Text
 
     End Sub
 
     Private Sub lvwFiles_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lvwFiles.MouseDown
 
         ' Recorded here for the Click handler, which uses it without checking for Nothing.
-        mySelectedListNode = Me.lvwFiles.GetItemAt(e.X, e.Y)
+        mySelectedListItem = Me.lvwFiles.GetItemAt(e.X, e.Y)
 
     End Sub
 
